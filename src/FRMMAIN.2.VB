@@ -32,7 +32,7 @@ Partial Public Class frmMain
     Public Sub GETDATA(ByVal vintDatatype As Integer, ByVal vstrSQL As String, ByVal vstrFilename As String)
 
         Dim mintIndex As Integer
-        Dim mDataAccess As System.Data.OleDb.OleDbDataAdapter
+        Dim mDataAccess As ADODB.OleDbDataAdapter
         Dim mDataRow As System.Data.DataRow
         Dim mDataSet As System.Data.DataSet
         Dim mDataTable As System.Data.DataTable
@@ -45,7 +45,7 @@ Partial Public Class frmMain
         mCN = New ADODB.Connection
         mCN.Open(mstrCON)
 
-        mDataAccess = New System.Data.OleDb.OleDbDataAdapter 'enable the use of  SQL from a ADODB recordset
+        mDataAccess = New ADODB.OleDbDataAdapter 'enable the use of  SQL from a ADODB recordset
         mDataSet = New System.Data.DataSet 'create a new dataset object
         mstrSQL = vstrSQL
 
@@ -240,8 +240,8 @@ Partial Public Class frmMain
 
         UPDATEDISPLAY()
 
-        Panel3.BackgroundImage = New System.Drawing.Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "\PIC\PANEL3-1.JPG")
-        Me.BackgroundImage = New System.Drawing.Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "\PIC\MAINBACK1.JPG")
+        Panel3.BackgroundImage = New System.Drawing.Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "PIC/PANEL3-1.JPG")
+        Me.BackgroundImage = New System.Drawing.Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "PIC/MAINBACK1.JPG")
 
         mfrmStatus1.Close()
 
