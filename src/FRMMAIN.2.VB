@@ -240,8 +240,8 @@ Partial Public Class frmMain
 
         UPDATEDISPLAY()
 
-        Panel3.BackgroundImage = New System.Drawing.Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "PIC/PANEL3-1.JPG")
-        Me.BackgroundImage = New System.Drawing.Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "PIC/MAINBACK1.JPG")
+        Panel3.BackgroundImage = New System.Drawing.Bitmap(System.IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "PIC/PANEL3-1.JPG"))
+        Me.BackgroundImage = New System.Drawing.Bitmap(System.IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "PIC/MAINBACK1.JPG"))
 
         mfrmStatus1.Close()
 

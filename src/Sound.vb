@@ -6,11 +6,11 @@ Module Sound
     Private mPlayer As New WMPLib.WindowsMediaPlayer
 
     Public Sub WAV(ByVal vstrName As String, ByVal vintFlags As Integer)
-        mPlayer.URL = System.AppDomain.CurrentDomain.BaseDirectory & "SOUND/" & vstrName & ".WAV"
+        mPlayer.URL = System.IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "SOUND/" & vstrName & ".WAV")
     End Sub
 
     Public Sub MIDI(ByVal vstrName As String, ByVal vintFlags As Integer)
-        mPlayer.URL = System.AppDomain.CurrentDomain.BaseDirectory & "SOUND/" & vstrName & ".MID"
+        mPlayer.URL = System.IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "SOUND/" & vstrName & ".MID")
     End Sub
 
 End Module

@@ -150,8 +150,8 @@ Partial Public Class frmMain
         Call LOADOPTIONDATA()
         ' Picture names are built from paintPlayer(1). A matching PANEL3-n.JPG and MAINBACKn.JPG
         ' must exist for every value it can hold.
-        Panel3.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "PIC/" & "PANEL3-" & paintPlayer(1) & ".JPG")
-        Me.BackgroundImage = New Bitmap(System.AppDomain.CurrentDomain.BaseDirectory & "PIC/" & "MAINBACK" & paintPlayer(1) & ".JPG")
+        Panel3.BackgroundImage = New Bitmap(System.IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "PIC/" & "PANEL3-" & paintPlayer(1) & ".JPG"))
+        Me.BackgroundImage = New Bitmap(System.IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "PIC/" & "MAINBACK" & paintPlayer(1) & ".JPG"))
 
         rtxtEvent.Text = ""
         intLoading.Close()

@@ -1,0 +1,19 @@
+Public Class StartTests
+
+    <Fact>
+    Public Sub NewGameShowsRoom26WithItem8()
+        Using p As New Player
+            p.NewGame("Ann")
+            Assert.Equal(26, paintPlayer(2))
+            Assert.Equal(8, paintPlayer(20))
+            Assert.Equal(0, paintPlayer(21))
+            Assert.Equal("(1,26)", p.Game.lblRoomId.Text)
+            Assert.Equal("Front porch", p.Game.lblDesc.Text)
+            Assert.Contains("Qualeza's birthday", p.Game.rtxDesc2.Text)
+            Assert.Contains("NORTH  SOUTH  EAST  WEST", p.Game.rtxDesc2.Text)
+            Assert.Equal("1-Party invitation", p.Game.LstInventory.Items(0))
+            Assert.Equal("Ann", p.Game.lblName.Text)
+        End Using
+    End Sub
+
+End Class
