@@ -209,6 +209,7 @@ Partial Public Class frmMain
         paintPlayer(2) = 26
         paintPlayer(3) = 0
         paintPlayer(4) = 0
+        pintMove = 0
 
         'Initialization
         For mintLoop = 1 To 64

@@ -465,16 +465,20 @@ Partial Public Class frmMain
 		Me.Visible = False
 		titleForm = New frmTitle
 		titleForm.ShowDialog()
-		' Choice 1 asks for a name and starts a new game, and 2 loads a game. Choices 3 and 4
-		' change nothing here.
+		' Choice 1 asks for a name and starts a new game, and 2 loads a game; both keep the window
+		' open. Choices 3 and 4 change nothing here.
 		Select Case pintTitleSelect
 			Case 1
 				Call GETUSERNAME()
 				statusForm = New frmStatus
 				statusForm.Show("Setting up New Game Data" & vbCrLf & "Please wait...")
 				Call NEWGAME()
+				statusForm.Close()
+				eventArgs.Cancel = True
 			Case 2
+				Call LOADGAMEDIALOG()
 				Call LOADGAME()
+				eventArgs.Cancel = True
 			Case 3
 			Case 4
 		End Select

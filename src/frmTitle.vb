@@ -26,7 +26,9 @@ Public Class frmTitle
         decrypter.filetoopen = "HOF.DAT"
         decrypter.filetosave = "lddtmpl"
         decrypter.password = "24681357"
-        astrLine = decrypter.cryptIt().ToString().Split(New String() {vbCrLf}, StringSplitOptions.None)
+        decrypter.cryptIt()
+        If Not System.IO.File.Exists("lddtmpl") Then Exit Sub
+        astrLine = System.IO.File.ReadAllLines("lddtmpl")
         System.IO.File.Delete("lddtmpl")
         If astrLine.Length < 41 Then Exit Sub
         For x = 1 To 10
