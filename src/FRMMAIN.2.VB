@@ -230,6 +230,7 @@ Partial Public Class frmMain
         paintSpecial(1) = 500
 
         pblnGameOver = False
+        pblnComplete = False
 
 
         Dim mfrmStatus1 As New frmStatus

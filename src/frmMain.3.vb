@@ -13,6 +13,7 @@ Partial Public Class frmMain
         Dim m As Integer
         Dim o As Integer
         pblnGameOver = False
+        pblnComplete = False
         Dim intLoading As New frmStatus
         intLoading.Show("Restore previously Saved game" & vbCrLf & "Please wait...")
         Call INITIALDATA()

@@ -89,11 +89,15 @@ Public Class Player
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lst, New Object() {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Picks the row that starts with this text in the next frmInput.</summary>
-    Public Sub Choose(ByVal vstrRowStart As String)
+    Public Sub Examine(ByVal vstrRow As String)
+        ClickRow(Game.lstExamine, vstrRow)
+    End Sub
+
+    ''' <summary>Picks the row "n - vstrItem" in the next frmInput; Nothing picks no row.</summary>
+    Public Sub Choose(ByVal vstrItem As String)
         Answer(Of frmInput)(Sub(f)
                                 For i = 0 To f.lstItem.Items.Count - 1
-                                    If CStr(f.lstItem.Items(i)).StartsWith(vstrRowStart) Then f.lstItem.SelectedIndex = i
+                                    If CStr(f.lstItem.Items(i)).EndsWith(" - " & vstrItem) Then f.lstItem.SelectedIndex = i
                                 Next
                                 f.btnOK.PerformClick()
                             End Sub)
@@ -107,6 +111,61 @@ Public Class Player
                                  Next
                                  f.btnOK.PerformClick()
                              End Sub)
+    End Sub
+
+    ''' <summary>Walks one room for each letter: N, S, E or W.</summary>
+    Public Sub Go(ByVal vstrWay As String)
+        For Each c In vstrWay
+            Select Case c
+                Case "N"c : Game.btnNorth.PerformClick()
+                Case "S"c : Game.btnSouth.PerformClick()
+                Case "E"c : Game.btnEast.PerformClick()
+                Case "W"c : Game.btnWest.PerformClick()
+            End Select
+        Next
+    End Sub
+
+    Public Sub Pick(ByVal vstrItem As String)
+        Choose(vstrItem)
+        Game.btnPick.PerformClick()
+    End Sub
+
+    Public Sub Use(ByVal vstrItem As String)
+        Choose(vstrItem)
+        Game.btnUseItem.PerformClick()
+    End Sub
+
+    Public Sub OpenThing(ByVal vstrRowEnd As String)
+        ChooseToOpenOrClose(vstrRowEnd)
+        Game.btnOpen.PerformClick()
+    End Sub
+
+    ''' <summary>Presses the special option button whose label reads vstrOption.</summary>
+    Public Sub TakeOption(ByVal vstrOption As String)
+        Dim labels = {Game.lblOpt1, Game.lblOpt2, Game.lblOpt3, Game.lblOpt4, Game.lblOpt5}
+        Dim buttons = {Game.btnOpt1, Game.btnOpt2, Game.btnOpt3, Game.btnOpt4, Game.btnOpt5}
+        For i = 0 To 4
+            If labels(i).Visible AndAlso labels(i).Text = vstrOption Then
+                buttons(i).PerformClick()
+                Return
+            End If
+        Next
+        Assert.Fail("no option " & vstrOption & " in room " & paintPlayer(2))
+    End Sub
+
+    ''' <summary>Puts the player in another room, as the special options do.</summary>
+    Public Sub MoveTo(ByVal vintRoom As Integer)
+        paintPlayer(2) = vintRoom
+        pblnNewRoom = True
+        Game.UPDATEDISPLAY()
+    End Sub
+
+    ''' <summary>Forgets the Hall of Fame in memory, as a new start of the program does.</summary>
+    Public Shared Sub ForgetHallOfFame()
+        Array.Clear(pastrHOF, 0, 11)
+        Array.Clear(paintHOF, 0, 11)
+        Array.Clear(paintHOFP, 0, 11)
+        Array.Clear(paintHOFM, 0, 11)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -1,30 +1,20 @@
 Public Class SaveLoadTests
 
-    ''' <summary>Forgets the table in memory, as a new start of the program does.</summary>
-    Private Shared Sub ForgetHallOfFame()
-        Array.Clear(pastrHOF, 0, 11)
-        Array.Clear(paintHOF, 0, 11)
-        Array.Clear(paintHOFP, 0, 11)
-        Array.Clear(paintHOFM, 0, 11)
-    End Sub
-
     <Fact>
     Public Sub SaveThenLoadRestoresTheGame()
         Using p As New Player
             p.NewGame("Saver")
-            p.ChooseToOpenOrClose("North:Closed door")
-            p.Game.btnOpen.PerformClick()
+            p.OpenThing("North:Closed door")
             p.Game.btnNorth.PerformClick()
-            Player.ClickRow(p.Game.lstExamine, "Lamps in living room")
-            p.Choose("1 - Lampshade")
-            p.Game.btnPick.PerformClick()
+            p.Examine("Lamps in living room")
+            p.Pick("Lampshade")
             p.AnswerMessage("Yes")
             p.AnswerMessage("OK")
             p.Game.btnSaveGame.PerformClick()
             Dim saved = paintPlayer.Clone(), moves = pintMove, special1 = paintSpecial(1)
 
             p.Game.btnSouth.PerformClick()
-            p.Choose("1 - Lampshade")
+            p.Choose("Lampshade")
             p.Game.btnDrop.PerformClick()
             Assert.NotEqual(saved, paintPlayer)
 
@@ -71,7 +61,7 @@ Public Class SaveLoadTests
     <Fact>
     Public Sub EndGameRanksTheScoreAndTheNextTitleListsIt()
         IO.File.Delete(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "HOF.DAT"))
-        ForgetHallOfFame()
+        Player.ForgetHallOfFame()
         pastrHOF(1) = "Champion"
         paintHOF(1) = 500
         Using p As New Player
@@ -83,7 +73,7 @@ Public Class SaveLoadTests
             p.Game.btnExit.PerformClick()
         End Using
 
-        ForgetHallOfFame()
+        Player.ForgetHallOfFame()
         Dim listing As String() = Nothing
         Using p As New Player
             p.Answer(Of frmTitle)(Sub(t)
@@ -100,7 +90,7 @@ Public Class SaveLoadTests
 
     <Fact>
     Public Sub SetHighScoreMovesAListedPlayerUpOnlyForAHigherScore()
-        ForgetHallOfFame()
+        Player.ForgetHallOfFame()
         Dim names = {"", "A", "B", "C", "Me", "D"}
         For x = 1 To 5
             pastrHOF(x) = names(x)
