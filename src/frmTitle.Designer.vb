@@ -62,7 +62,7 @@ Partial Class frmTitle
         '
         'frmTitle
         '
-        Me.ClientSize = New System.Drawing.Size(484, 322)
+        Me.ClientSize = New System.Drawing.Size(484, 345)
         Me.ControlBox = False
         Me.Controls.Add(Me.lblTitle)
         Me.Controls.Add(Me.lblHOF)

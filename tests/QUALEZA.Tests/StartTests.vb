@@ -16,4 +16,24 @@ Public Class StartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ClosingTheWindowReturnsToTheTitleAndANewGameKeepsItOpen()
+        Using p As New Player
+            p.NewGame("First")
+            p.Go("W")
+            p.AnswerMessage("Yes")
+            p.Answer(Of frmTitle)(Sub(t) t.btnNewGame.PerformClick())
+            p.Answer(Of frmEntry)(Sub(f)
+                                      f.txtEntry.Text = "Second"
+                                      f.btnOK.PerformClick()
+                                  End Sub)
+            p.Game.Close()
+            Assert.False(p.Game.IsDisposed)
+            Assert.True(p.Game.Visible)
+            Assert.Equal(26, paintPlayer(2))
+            Assert.Equal("Second", p.Game.lblName.Text)
+            Assert.Equal(0, pintMove)
+        End Using
+    End Sub
+
 End Class
