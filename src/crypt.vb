@@ -36,7 +36,7 @@ Public Class crypt
             File.WriteAllBytes(filetosave, abytOut)
             If mstrDirection = "encrypt" Then abytOut = abytIn
             Return New StringBuilder(Encoding.UTF8.GetString(abytOut))
-        Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is CryptographicException
+        Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is CryptographicException OrElse TypeOf ex Is ArgumentException
             Return New StringBuilder
         End Try
     End Function

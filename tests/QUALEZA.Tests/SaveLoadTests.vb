@@ -37,12 +37,12 @@ Public Class SaveLoadTests
 
     <Fact>
     Public Sub MissingOrBrokenSaveStartsANewGame()
-        IO.File.WriteAllBytes(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Broken.ADV"), New Byte() {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16})
-        For Each name In {"Nobody.ADV", "Broken.ADV"}
+        IO.File.WriteAllBytes(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Broken.ADV"), New Byte() {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13})
+        For Each name In {"Nobody.ADV", "Broken.ADV", ""}
             Using p As New Player
                 p.NewGame("Old")
                 p.Game.btnWest.PerformClick()
-                pstrFilename = IO.Path.GetFullPath(name)
+                pstrFilename = If(name = "", "", IO.Path.GetFullPath(name))
                 p.AnswerMessage("OK")
                 p.Answer(Of frmEntry)(Sub(f)
                                           f.txtEntry.Text = "Fresh"
