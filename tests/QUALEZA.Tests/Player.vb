@@ -96,9 +96,7 @@ Public Class Player
     ''' <summary>Picks the row "n - vstrItem" in the next frmInput; Nothing picks no row.</summary>
     Public Sub Choose(ByVal vstrItem As String)
         Answer(Of frmInput)(Sub(f)
-                                For i = 0 To f.lstItem.Items.Count - 1
-                                    If CStr(f.lstItem.Items(i)).EndsWith(" - " & vstrItem) Then f.lstItem.SelectedIndex = i
-                                Next
+                                SelectRowEndingWith(f.lstItem, " - " & vstrItem)
                                 f.btnOK.PerformClick()
                             End Sub)
     End Sub
@@ -106,11 +104,15 @@ Public Class Player
     ''' <summary>Picks the row that ends with this text in the next open or close list.</summary>
     Public Sub ChooseToOpenOrClose(ByVal vstrRowEnd As String)
         Answer(Of frmEntry2)(Sub(f)
-                                 For i = 0 To f.lstItem.Items.Count - 1
-                                     If CStr(f.lstItem.Items(i)).EndsWith(vstrRowEnd) Then f.lstItem.SelectedIndex = i
-                                 Next
+                                 SelectRowEndingWith(f.lstItem, vstrRowEnd)
                                  f.btnOK.PerformClick()
                              End Sub)
+    End Sub
+
+    Private Shared Sub SelectRowEndingWith(ByVal lst As ListBox, ByVal vstrRowEnd As String)
+        For i = 0 To lst.Items.Count - 1
+            If CStr(lst.Items(i)).EndsWith(vstrRowEnd) Then lst.SelectedIndex = i
+        Next
     End Sub
 
     ''' <summary>Walks one room for each letter: N, S, E or W.</summary>
