@@ -37,7 +37,7 @@ Partial Public Class frmMain
             'Read attributes
             For m = 1 To 30
                 ' At end of file ReadLine returns Nothing, so a short file fails here. The general
-                ' Catch below takes it, and loading then carries on with the data read so far.
+                ' Catch below takes it and starts a new game instead.
                 strLine = uoTextStream.ReadLine
                 ' The value is the text after the first separator. With no separator, IndexOf
                 ' gives -1 and Substring(0) keeps the whole line.
@@ -130,8 +130,8 @@ Partial Public Class frmMain
 
             uoTextStream.Close()
 
-            ' The decrypted copy is deleted only after every line has been read. Any exception
-            ' above skips this step.
+            ' The decrypted copy is deleted once every line has been read. After an exception
+            ' above, the general Catch closes and deletes it.
             Dim fiNewCopy As System.IO.FileInfo
             fiNewCopy = New System.IO.FileInfo(strOldFilename)
             fiNewCopy.Delete()
@@ -143,10 +143,14 @@ Partial Public Class frmMain
         Catch ex As Exception
             'Display the error message
             MessageBox.Show(ex.Message, pstrPlayername, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If uoTextStream IsNot Nothing Then uoTextStream.Close()
+            System.IO.File.Delete(strOldFilename)
+            Call GETUSERNAME()
+            Call NEWGAME()
         End Try
 
         ' This runs after either Catch as well, so the description, option and picture loads must
-        ' cope with new-game or partly loaded data.
+        ' cope with new-game data.
         Call LOADDESCDATA()
         Call LOADOPTIONDATA()
         ' Picture names are built from paintPlayer(1). A matching PANEL3-n.JPG and MAINBACKn.JPG
@@ -194,6 +198,7 @@ Partial Public Class frmMain
         Me.Visible = False
         frmNewTitle = New frmTitle
         frmNewTitle.ShowDialog()
+        frmNewTitle.Dispose()
 
         Call CHKTITLESELECT()
         Me.Visible = True

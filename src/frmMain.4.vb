@@ -742,15 +742,16 @@ Partial Public Class frmMain
                     paintSpecial(6) = 1 Then
 
                     ' With the mask on, the raw chicken moves from the inventory to the room
-                    ' floor. This text goes straight to the event box rather than through
-                    ' pstrItemused.
-                    rtxtEvent.Text += "You slowly place the chicken in " & _
+                    ' floor.
+                    pstrItemused = "[Place raw chicken in one corner]"
+
+                    pstrItemDesc = "You slowly place the chicken in " & _
                                    "one corner."
 
-                    rtxtEvent.Text += "The zombies do not seem to be " & _
+                    pstrItemDesc += "The zombies do not seem to be " & _
                                       "interested in it."
 
-                    rtxtEvent.Text += "May be you need to cook it first." & _
+                    pstrItemDesc += "May be you need to cook it first." & _
                                       vbNewLine
 
                     Call REMOVEINVENTORY(19)
@@ -1524,6 +1525,7 @@ Partial Public Class frmMain
                 Next
 
                 pfrmInput.ShowDialog()
+                pfrmInput.Dispose()
 
             Case 2
 
@@ -1550,6 +1552,7 @@ Partial Public Class frmMain
                 Next
 
                 pfrmInput.ShowDialog()
+                pfrmInput.Dispose()
 
 
             Case 3
@@ -1576,6 +1579,7 @@ Partial Public Class frmMain
                 Next
 
                 pfrmInput.ShowDialog()
+                pfrmInput.Dispose()
 
 
         End Select

@@ -346,7 +346,7 @@ Partial Public Class frmMain
 						x = rtxtEvent
 						x.Text = x.Text & "You start smelling the smell of cooked chicken."
 						x = rtxtEvent
-						x.Text = x.Text & "But based on its appearance, you guess only the zombies might like it."
+						x.Text = x.Text & "But based on its appearance, you guess only the zombies might like it." & vbCrLf
 
 						
 						REMOVEINVENTORY(19)
@@ -465,8 +465,9 @@ Partial Public Class frmMain
 		Me.Visible = False
 		titleForm = New frmTitle
 		titleForm.ShowDialog()
+		titleForm.Dispose()
 		' Choice 1 asks for a name and starts a new game, and 2 loads a game; both keep the window
-		' open. Choices 3 and 4 change nothing here.
+		' open and enable its buttons again. Choices 3 and 4 change nothing here.
 		Select Case pintTitleSelect
 			Case 1
 				Call GETUSERNAME()
@@ -475,10 +476,12 @@ Partial Public Class frmMain
 				Call NEWGAME()
 				statusForm.Close()
 				eventArgs.Cancel = True
+				Call ENABLEBUTTONS()
 			Case 2
 				Call LOADGAMEDIALOG()
 				Call LOADGAME()
 				eventArgs.Cancel = True
+				Call ENABLEBUTTONS()
 			Case 3
 			Case 4
 		End Select

@@ -188,6 +188,10 @@ Partial Public Class frmMain
         btnSouth.Enabled = True
         btnEast.Enabled = True
         btnWest.Enabled = True
+        btnNW.Enabled = True
+        btnNE.Enabled = True
+        btnSW.Enabled = True
+        btnSE.Enabled = True
         btnSay.Enabled = True
         btnPick.Enabled = True
         btnDrop.Enabled = True

@@ -38,7 +38,11 @@ Public Class SaveLoadTests
     <Fact>
     Public Sub MissingOrBrokenSaveStartsANewGame()
         IO.File.WriteAllBytes(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Broken.ADV"), New Byte() {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13})
-        For Each name In {"Nobody.ADV", "Broken.ADV", ""}
+        Dim shortText = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Short.txt")
+        IO.File.WriteAllText(shortText, "Short" & vbCrLf & "1,1" & vbCrLf & "2,30" & vbCrLf)
+        Dim crypter As New crypt("encrypt") With {.filetoopen = shortText, .filetosave = IO.Path.ChangeExtension(shortText, "ADV"), .password = "24681357"}
+        crypter.cryptIt()
+        For Each name In {"Nobody.ADV", "Broken.ADV", "", "Short.ADV"}
             Using p As New Player
                 p.NewGame("Old")
                 p.Game.btnWest.PerformClick()
@@ -50,7 +54,7 @@ Public Class SaveLoadTests
                                       End Sub)
                 p.AnswerMessage("OK")
                 p.Game.LOADGAME()
-                Assert.Equal({"PREVIOUS SAVED GAME NOT FOUND!", "LOAD GAME DATA"}, p.Messages)
+                Assert.Equal({If(name = "Short.ADV", "Short", "PREVIOUS SAVED GAME NOT FOUND!"), "LOAD GAME DATA"}, p.Messages)
                 Assert.Equal(26, paintPlayer(2))
                 Assert.Equal(8, paintPlayer(20))
                 Assert.Equal("Fresh", p.Game.lblName.Text)

@@ -36,4 +36,22 @@ Public Class StartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ANewGameAfterADeathCanBePlayed()
+        Using p As New Player
+            p.NewGame("Dead")
+            p.MoveTo(57)
+            p.AnswerMessage("OK")
+            p.Go("N")
+            Assert.False(p.Game.btnPick.Enabled)
+            p.AnswerMessage("Yes")
+            p.Answer(Of frmTitle)(Sub(t) t.btnNewGame.PerformClick())
+            p.Answer(Of frmEntry)(Sub(f) f.btnOK.PerformClick())
+            p.Game.Close()
+            Assert.True(p.Game.btnPick.Enabled)
+            Assert.True(p.Game.btnNorth.Enabled)
+            Assert.True(p.Game.btnNW.Enabled)
+        End Using
+    End Sub
+
 End Class

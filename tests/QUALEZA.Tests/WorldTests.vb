@@ -57,6 +57,20 @@ Public Class WorldTests
     End Sub
 
     <Fact>
+    Public Sub RawChickenAmongTheZombiesWithTheMaskOnIsLeftInACorner()
+        Using p As New Player
+            p.NewGame()
+            p.Game.ADDINVENTORY(19)
+            paintSpecial(6) = 1
+            p.MoveTo(35)
+            p.Use("Raw chicken")
+            Assert.Equal(19, paintRoomItem(1, 35, 1))
+            Assert.Contains("[Place raw chicken in one corner]" & vbCrLf & "You slowly place the chicken", p.Game.rtxtEvent.Text)
+            Assert.DoesNotContain("Nothing happened", p.Game.rtxtEvent.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OpenedDoorLetsThePlayerThroughAndClosedDoorStopsHim()
         Using p As New Player
             p.NewGame()
