@@ -57,7 +57,7 @@ Partial Class frmMain
         Me.TextBox1 = New System.Windows.Forms.TextBox
         Me.btnOpen = New System.Windows.Forms.Button
         Me.btnClose = New System.Windows.Forms.Button
-        Me.rtxDesc2 = New QUALEZA.RichTextBoxHS
+        Me.rtxDesc2 = New System.Windows.Forms.RichTextBox
         Me.Panel1.SuspendLayout()
         Me.Panel3.SuspendLayout()
         CType(Me.picLocation, System.ComponentModel.ISupportInitialize).BeginInit()

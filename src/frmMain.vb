@@ -60,7 +60,7 @@ Partial Public Class frmMain
     Friend WithEvents btnSW As System.Windows.Forms.Button
     Friend WithEvents btnSE As System.Windows.Forms.Button
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
-    Friend WithEvents rtxDesc2 As QUALEZA.RichTextBoxHS
+    Friend WithEvents rtxDesc2 As System.Windows.Forms.RichTextBox
     Friend WithEvents btnOpen As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
 
