@@ -36,7 +36,6 @@ Partial Public Class frmMain
         Dim mDataRow As System.Data.DataRow
         Dim mDataSet As System.Data.DataSet
         Dim mDataTable As System.Data.DataTable
-        Dim mstrSQL As String
 
         Dim mstrCON As String
 
@@ -47,10 +46,9 @@ Partial Public Class frmMain
 
         mDataAccess = New ADODB.OleDbDataAdapter 'enable the use of  SQL from a ADODB recordset
         mDataSet = New System.Data.DataSet 'create a new dataset object
-        mstrSQL = vstrSQL
 
         mRS = New ADODB.Recordset
-        mRS.Open(mstrSQL, mCN, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly, -1)
+        mRS.Open(vstrSQL, mCN, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly, -1)
 
         Select Case vintDatatype
 
@@ -203,7 +201,6 @@ Partial Public Class frmMain
         GETDATA(3, mstrSQL, "ROOM.MDB")
 
         rtxtEvent.Text = ""
-        pstrPlayername = pstrPlayername
 
         paintPlayer(1) = 1
         paintPlayer(2) = 26
@@ -686,14 +683,10 @@ Partial Public Class frmMain
     Public Sub ChangeBold()
         ' Get the current font and its size.
         Dim currentFont As System.Drawing.Font = rtxDesc2.SelectionFont
-        Dim newFontStyle As System.Drawing.FontStyle
 
-        ' Apply bold formatting.
-        newFontStyle = FontStyle.Bold
-
-        ' Set the font to the new style.
+        ' Set the font to the same family and size in bold.
         rtxDesc2.SelectionFont = New Font( _
-           currentFont.FontFamily, currentFont.Size, newFontStyle)
+           currentFont.FontFamily, currentFont.Size, FontStyle.Bold)
 
     End Sub
 

@@ -6,7 +6,6 @@ Partial Public Class frmMain
     Public Sub LOADGAME()
         Dim intHeader As Integer
         Dim uoTextStream As System.IO.StreamReader
-        Dim uoText As System.Text.StringBuilder
         Dim strLine As String
         Dim strOldFilename As String = "tmplddl"
         Dim intPlayerRoom As Integer
@@ -23,9 +22,8 @@ Partial Public Class frmMain
         crypter.filetoopen = pstrFilename
         crypter.filetosave = strOldFilename
         crypter.password = "24681357"
-        uoText = crypter.cryptIt()
+        crypter.cryptIt()
 
-        'manipulate the streamed text in memory - uoText
         Try
             ' The file is read in a fixed line order: name, 30 attributes, 144 rooms, 144 visit
             ' flags, 50 specials, then the move count. That is 7282 lines in all.

@@ -10,7 +10,6 @@ Partial Public Class frmMain
 	''' current room and slot, then advances the event line counter and refreshes the display.
 	''' </summary>
 	Public Sub OPTIONRESPONSE()
-		Dim x As System.Windows.Forms.RichTextBox
 		
 		' The click sound plays on every choice, before any outcome.
 		Sound.WAV("clickopt", 0)
@@ -18,21 +17,16 @@ Partial Public Class frmMain
 		' A pintOption outside 1 to 5 echoes nothing, but it is still looked up below.
 		Select Case pintOption
 			Case 1
-				x = rtxtEvent
 				' The chosen option is echoed in brackets on its own line before its outcome.
-				x.Text = x.Text & "[" & lblOpt1.Text & "]" & vbCrLf
+				rtxtEvent.Text &= "[" & lblOpt1.Text & "]" & vbCrLf
 			Case 2
-				x = rtxtEvent
-				x.Text = x.Text & "[" & lblOpt2.Text & "]" & vbCrLf
+				rtxtEvent.Text &= "[" & lblOpt2.Text & "]" & vbCrLf
 			Case 3
-				x = rtxtEvent
-				x.Text = x.Text & "[" & lblOpt3.Text & "]" & vbCrLf
+				rtxtEvent.Text &= "[" & lblOpt3.Text & "]" & vbCrLf
 			Case 4
-				x = rtxtEvent
-				x.Text = x.Text & "[" & lblOpt4.Text & "]" & vbCrLf
+				rtxtEvent.Text &= "[" & lblOpt4.Text & "]" & vbCrLf
 			Case 5
-				x = rtxtEvent
-				x.Text = x.Text & "[" & lblOpt5.Text & "]" & vbCrLf
+				rtxtEvent.Text &= "[" & lblOpt5.Text & "]" & vbCrLf
 		End Select
 		
 		
@@ -45,30 +39,24 @@ Partial Public Class frmMain
 				' that entry to another id makes the same slot answer differently next time.
 				Select Case paintRoomOption(paintPlayer(1), paintPlayer(2), pintOption)
 					Case 1 'FIRE
-						x = rtxtEvent
-						x.Text = x.Text & "Ouch! That's really hot!" & vbCrLf
+						rtxtEvent.Text &= "Ouch! That's really hot!" & vbCrLf
 						' Follow-up writes use a fixed room number, so they update that room's
 						' slot for this option position, not necessarily the room the player is
 						' in.
 						paintRoomOption(1, 18, pintOption) = 2
 						Sound.WAV("ouch", 0)
 					Case 2 'FURNACE
-						x = rtxtEvent
-						x.Text = x.Text & "Haven't you learnt the lesson that fire is really hot?" & vbCrLf
+						rtxtEvent.Text &= "Haven't you learnt the lesson that fire is really hot?" & vbCrLf
 					Case 3 'BED
-						x = rtxtEvent
-						x.Text = x.Text & "No way! Qualeza talks all the time about the monsters under his bed!" & vbCrLf
+						rtxtEvent.Text &= "No way! Qualeza talks all the time about the monsters under his bed!" & vbCrLf
 						paintRoomOption(1, 2, pintOption) = 4
 					Case 4 'LOOK
-						x = rtxtEvent
-						x.Text = x.Text & "No. Qualeza tells horror stories about the monsters under there." & vbCrLf
+						rtxtEvent.Text &= "No. Qualeza tells horror stories about the monsters under there." & vbCrLf
 						paintRoomOption(1, 2, pintOption) = 6
 					Case 5 'PAT
-						x = rtxtEvent
-						x.Text = x.Text & "It is already very well arranged. You pat on the bed just in case there is some dust. That is all you can do..." & vbCrLf
+						rtxtEvent.Text &= "It is already very well arranged. You pat on the bed just in case there is some dust. That is all you can do..." & vbCrLf
 					Case 6 'CHECK
-						x = rtxtEvent
-						x.Text = x.Text & "OK, for the sake of curiosity, you looked under the bed and find nothing interesting..." & vbCrLf
+						rtxtEvent.Text &= "OK, for the sake of curiosity, you looked under the bed and find nothing interesting..." & vbCrLf
 					Case 7 'SLEEP/THINK iN BED
 						' Game-ending choices only set the message and the flag. Nothing is
 						' appended to the event log here, and GAMEOVER prints the message.
@@ -76,60 +64,46 @@ Partial Public Class frmMain
 						pstrGameover = pstrGameover & "You hear the scraping of stone on stone and it's the gargoyles. Oh, and it only come out when it's dark. You don't live long enough to find out if the gargoyles are nice or not. You guess not." & vbCrLf
 						pblnGameOver = True
 					Case 8 'TALK OLD MAN
-						x = rtxtEvent
-						x.Text = x.Text & "He ignores you." & vbCrLf
+						rtxtEvent.Text &= "He ignores you." & vbCrLf
 						paintRoomOption(1, 34, pintOption) = 9
 					Case 9 '2nd RESPONSE
-						x = rtxtEvent
 						' There is no line break here, so the next sentence continues on the same
 						' log line.
-						x.Text = x.Text & "He looks at you and grunts, whaps you with his cane, and goes back to feeding the birds. Real 'nice' guy. "
-						x = rtxtEvent
-						x.Text = x.Text & "You stand up before he can hit you again." & vbCrLf
+						rtxtEvent.Text &= "He looks at you and grunts, whaps you with his cane, and goes back to feeding the birds. Real 'nice' guy. "
+						rtxtEvent.Text &= "You stand up before he can hit you again." & vbCrLf
 						paintRoomOption(1, 34, pintOption) = 10
 					Case 10 'TALK OLD MAN
-						x = rtxtEvent
-						x.Text = x.Text & "Talk to him and get hit again? No way." & vbCrLf
+						rtxtEvent.Text &= "Talk to him and get hit again? No way." & vbCrLf
 					Case 11 'SIT DOWN
-						x = rtxtEvent
-						x.Text = x.Text & "You sit down by the man." & vbCrLf
+						rtxtEvent.Text &= "You sit down by the man." & vbCrLf
 						REMOVEOPTION(pintOption)
 					Case 12 'HIT OLD MAN
-						x = rtxtEvent
-						x.Text = x.Text & "Although he may deserve it, you don't. "
-						x = rtxtEvent
-						x.Text = x.Text & "You were always taught to respect your elders." & vbCrLf
+						rtxtEvent.Text &= "Although he may deserve it, you don't. "
+						rtxtEvent.Text &= "You were always taught to respect your elders." & vbCrLf
 					Case 13 'GRAB BIRD SEED
 						' A nonzero paintPlayer(30) blocks the pickup and leaves the option in
 						' place, so it can be tried again later.
 						If paintPlayer(30) <> 0 Then
-							x = rtxtEvent
-							x.Text = x.Text & "You are holding too many items!" & vbCrLf
+							rtxtEvent.Text &= "You are holding too many items!" & vbCrLf
 						Else
-							x = rtxtEvent
-							x.Text = x.Text & "You grab a handful of the old man's birdseeds." & vbCrLf
+							rtxtEvent.Text &= "You grab a handful of the old man's birdseeds." & vbCrLf
 							ADDINVENTORY(13)
 							REMOVEOPTION(pintOption)
 						End If
 					Case 14 'CLIMB ROPE LADDER UP TO TREE HOUSE
-						x = rtxtEvent
-						x.Text = x.Text & "You climb up the rope ladder and find yourself in a treehouse." & vbCrLf
+						rtxtEvent.Text &= "You climb up the rope ladder and find yourself in a treehouse." & vbCrLf
 						' Movement only changes the room number; UPDATEDISPLAY below refreshes the
 						' view.
 						paintPlayer(2) = 49
 					Case 15 'TREEHOSE ROPE LADDER REMOVE
-						x = rtxtEvent
-						x.Text = x.Text & "It is firmly attached to the branch where treehouse is located." & vbCrLf
+						rtxtEvent.Text &= "It is firmly attached to the branch where treehouse is located." & vbCrLf
 						paintRoomOption(1, 58, pintOption) = 16
 					Case 16 '2nd RESPONSE
-						x = rtxtEvent
-						x.Text = x.Text & "The ladder needs to stay where it is. Besides your attempt to pull it down is unfruitful." & vbCrLf
+						rtxtEvent.Text &= "The ladder needs to stay where it is. Besides your attempt to pull it down is unfruitful." & vbCrLf
 					Case 17 'READ COMIC
-						x = rtxtEvent
-						x.Text = x.Text & "You don't have time to read about Archie and Jughead right now." & vbCrLf
+						rtxtEvent.Text &= "You don't have time to read about Archie and Jughead right now." & vbCrLf
 					Case 18 'CLIMB DOWN ROPE LADDER
-						x = rtxtEvent
-						x.Text = x.Text & "You climb down the rope ladder from the treehouse." & vbCrLf
+						rtxtEvent.Text &= "You climb down the rope ladder from the treehouse." & vbCrLf
 						paintPlayer(2) = 58
 					Case 19 'LEAP FROM TREEHOUSE
 						pstrGameover = "You take a deep breath and then leap from the treehouse."
@@ -137,8 +111,7 @@ Partial Public Class frmMain
 						pstrGameover = pstrGameover & "Don't try to be superman next time!"
 						pblnGameOver = True
 					Case 20 'EAT BERRIES
-						x = rtxtEvent
-						x.Text = x.Text & "You eat several of the weird berries and feel slightly dizzy...Doesn't seem like a good stuff to eat..." & vbCrLf
+						rtxtEvent.Text &= "You eat several of the weird berries and feel slightly dizzy...Doesn't seem like a good stuff to eat..." & vbCrLf
 						paintRoomOption(1, 51, pintOption) = 21
 						Sound.WAV("trippy", 0)
 					Case 21 'EAT BERRIES AGAIN
@@ -154,41 +127,31 @@ Partial Public Class frmMain
 						pstrGameover = pstrGameover & "In another words you are mad!" & vbCrLf
 						pblnGameOver = True
 					Case 22 'CATCH SPARROW
-						x = rtxtEvent
-						x.Text = x.Text & "You could not catch them, they are highly alert..." & vbCrLf
+						rtxtEvent.Text &= "You could not catch them, they are highly alert..." & vbCrLf
 					Case 23 'CATCH SPARROW AGAIN
-						x = rtxtEvent
-						x.Text = x.Text & "You manage to trap a small sparrow on the ground and pluck out its feather one by one...Does that make you feel better now?" & vbCrLf
+						rtxtEvent.Text &= "You manage to trap a small sparrow on the ground and pluck out its feather one by one...Does that make you feel better now?" & vbCrLf
 						paintRoomOption(1, 51, pintOption) = 24
 					Case 24 'CATCH SPARROW AGAIN
-						x = rtxtEvent
-						x.Text = x.Text & "You could not catch them, they are highly alert now, even with any birdseeds." & vbCrLf
+						rtxtEvent.Text &= "You could not catch them, they are highly alert now, even with any birdseeds." & vbCrLf
 					Case 25 'EAT MUSHROOM 1
-						x = rtxtEvent
-						x.Text = x.Text & "You picked one of the largest spotted mushrooms and consume it. Woow! Dudes, this is trippy!"
-						x = rtxtEvent
-						x.Text = x.Text & " Whoa. You have never been high before, but hey, it is not too bad."
-						x = rtxtEvent
-						x.Text = x.Text & "You can think of sounds as being colours, whoa, trippy..." & vbCrLf
+						rtxtEvent.Text &= "You picked one of the largest spotted mushrooms and consume it. Woow! Dudes, this is trippy!"
+						rtxtEvent.Text &= " Whoa. You have never been high before, but hey, it is not too bad."
+						rtxtEvent.Text &= "You can think of sounds as being colours, whoa, trippy..." & vbCrLf
 						paintRoomOption(1, 59, pintOption) = 26
 						Sound.WAV("trippy", 0)
 					Case 26 'EAT ANOTHER MUSHROOM
 						pstrGameover = "You lay unconscious...The lesson is beware of wild mushrooms!" & vbCrLf
 						pblnGameOver = True
 					Case 27 'CLIMB UP SEWER COVER
-						x = rtxtEvent
-						x.Text = x.Text & "You slip down into the sewer below the ground." & vbCrLf
+						rtxtEvent.Text &= "You slip down into the sewer below the ground." & vbCrLf
 						paintPlayer(2) = 45
 					Case 28 'GRAB THE BOOZE
 						' Only state 1 lets the player stay and drink. Any other value moves the
 						' player to room 4 instead.
 						If paintSpecial(3) = 1 Then
-							x = rtxtEvent
-							x.Text = x.Text & "You grab a can of booze and guzzle it."
-							x = rtxtEvent
-							x.Text = x.Text & "Your tolerance to alcohol is pretty low, so you immediately want to throw up." & vbCrLf
-							x = rtxtEvent
-							x.Text = x.Text & "Someone took off your lampshade on the head and leave you the silver key to the bathroom on the table." & vbCrLf
+							rtxtEvent.Text &= "You grab a can of booze and guzzle it."
+							rtxtEvent.Text &= "Your tolerance to alcohol is pretty low, so you immediately want to throw up." & vbCrLf
+							rtxtEvent.Text &= "Someone took off your lampshade on the head and leave you the silver key to the bathroom on the table." & vbCrLf
 							ADDITEM(27) 'SILVER KEY
 							ADDITEM(1) 'REMOVE LAMPSHADE
 							paintRoomOption(1, 3, pintOption) = 29
@@ -200,49 +163,40 @@ Partial Public Class frmMain
 							paintPlayer(4) = paintPlayer(4) + 1
 							Sound.WAV("Drink", 0)
 						Else
-							x = rtxtEvent
-							x.Text = x.Text & "You does not seem to belong here, someone usher you out of the house...And now you are outside of the house." & vbCrLf
+							rtxtEvent.Text &= "You does not seem to belong here, someone usher you out of the house...And now you are outside of the house." & vbCrLf
 							paintPlayer(2) = 4
 						End If
 					Case 29 'DRINK THE BOOZE
-						x = rtxtEvent
-						x.Text = x.Text & "There is no way you are going to do that again!" & vbCrLf
+						rtxtEvent.Text &= "There is no way you are going to do that again!" & vbCrLf
 					Case 30 'BRUSH TEETH
-						x = rtxtEvent
-						x.Text = x.Text & "You scrub away those evil cavities. Now look at those pearly whites!" & vbCrLf
+						rtxtEvent.Text &= "You scrub away those evil cavities. Now look at those pearly whites!" & vbCrLf
 					Case 31 'VOMIT IN TOILET
-						x = rtxtEvent
-						x.Text = x.Text & "You bend over the toilet and empty your stomach."
-						x = rtxtEvent
-						x.Text = x.Text & "Mmmm...You are feeling much better now." & vbCrLf
+						rtxtEvent.Text &= "You bend over the toilet and empty your stomach."
+						rtxtEvent.Text &= "Mmmm...You are feeling much better now." & vbCrLf
 						Sound.WAV("vomit", 0)
 						paintRoomOption(1, 11, pintOption) = 32
 						' Vomiting unlocks the shower and flush options.
 						CHKADDOPTION(33)
 						CHKADDOPTION(36)
 					Case 32 ' VOMIT IN TOILET 2
-						x = rtxtEvent
-						x.Text = x.Text & "You only have so much in your stomach, you know." & vbCrLf
+						rtxtEvent.Text &= "You only have so much in your stomach, you know." & vbCrLf
 					Case 33 'TAKE A SHOWER
 						' Washing happens only while paintSpecial(4) is 1. Mask and lampshade come
 						' off first so each becomes an item again.
 						If paintSpecial(4) = 1 Then
 							If paintSpecial(6) = 1 Then
 								paintSpecial(6) = 0
-								x = rtxtEvent
-								x.Text = x.Text & "You took off the hockey mask on you head." & vbCrLf
+								rtxtEvent.Text &= "You took off the hockey mask on you head." & vbCrLf
 								ADDITEM(28)
 							End If
 							' This shower accepts lampshade state 1 or 3. The tub case below
 							' strips it only on state 1.
 							If (paintSpecial(3) = 1) Or (paintSpecial(3) = 3) Then
 								paintSpecial(3) = 0
-								x = rtxtEvent
-								x.Text = x.Text & "You took off the cool lampshade on you head." & vbCrLf
+								rtxtEvent.Text &= "You took off the cool lampshade on you head." & vbCrLf
 								ADDITEM(1)
 							End If
-							x = rtxtEvent
-							x.Text = x.Text & "You take a warm shower washing away any dirt on yourself and change into a new looking clothes." & vbCrLf
+							rtxtEvent.Text &= "You take a warm shower washing away any dirt on yourself and change into a new looking clothes." & vbCrLf
 							paintSpecial(4) = 0
 							' After the first shower this slot switches to the tub response. That
 							' response always removes mask and lampshade, even when the player is
@@ -250,34 +204,28 @@ Partial Public Class frmMain
 							paintRoomOption(1, 11, pintOption) = 34
 							Sound.WAV("shower", 0)
 						Else
-							x = rtxtEvent
-							x.Text = x.Text & "You are quite clean at this moment, there is no need to take a shower yet." & vbCrLf
+							rtxtEvent.Text &= "You are quite clean at this moment, there is no need to take a shower yet." & vbCrLf
 						End If
 					Case 34 'SHOWER IN TUB
 						If paintSpecial(6) = 1 Then
 							paintSpecial(6) = 0
-							x = rtxtEvent
-							x.Text = x.Text & "You took off the hockey mask on you head." & vbCrLf
+							rtxtEvent.Text &= "You took off the hockey mask on you head." & vbCrLf
 							ADDITEM(28)
 						End If
 						If paintSpecial(3) = 1 Then
 							paintSpecial(3) = 0
-							x = rtxtEvent
-							x.Text = x.Text & "You took off the cool lampshade on you head." & vbCrLf
+							rtxtEvent.Text &= "You took off the cool lampshade on you head." & vbCrLf
 							ADDITEM(1)
 						End If
 						If paintSpecial(4) = 1 Then
-							x = rtxtEvent
-							x.Text = x.Text & "You take a warm shower washing away any dirt on yourself and change into a new looking clothes." & vbCrLf
+							rtxtEvent.Text &= "You take a warm shower washing away any dirt on yourself and change into a new looking clothes." & vbCrLf
 							paintSpecial(4) = 0
 						Else
-							x = rtxtEvent
-							x.Text = x.Text & "Errr...but you are quite clean at this moment, there is no need to take a shower yet." & vbCrLf
+							rtxtEvent.Text &= "Errr...but you are quite clean at this moment, there is no need to take a shower yet." & vbCrLf
 						End If
 					Case 35
 					Case 36 'FLUSH TOILET
-						x = rtxtEvent
-						x.Text = x.Text & "You watch in fascination as the water swirls away down the bowl." & vbCrLf
+						rtxtEvent.Text &= "You watch in fascination as the water swirls away down the bowl." & vbCrLf
 						Sound.WAV("flush", 0)
 					Case 37 'STEALING HOCKEY MASK
 						pstrGameover = "You slip a hockey mask under your shirt and start to leave the shop."
@@ -290,23 +238,17 @@ Partial Public Class frmMain
 						pstrGameover = pstrGameover & "You are going to spend some time in police station and definitely going to miss Qualeza's birthday!" & vbCrLf
 						pblnGameOver = True
 					Case 39
-						x = rtxtEvent
-						x.Text = x.Text & "You climb up to the ground above using the rungs." & vbCrLf
+						rtxtEvent.Text &= "You climb up to the ground above using the rungs." & vbCrLf
 						paintPlayer(2) = 30
 					Case 40 'TALK TO RHINO (1) (SICK)
-						x = rtxtEvent
-						x.Text = x.Text & "The rhino moans: 'Oh, my goodness. My stomach. It hurts so badly!'" & vbCrLf
+						rtxtEvent.Text &= "The rhino moans: 'Oh, my goodness. My stomach. It hurts so badly!'" & vbCrLf
 						paintRoomOption(1, 62, pintOption) = 41
 					Case 41 '(2) (SICK)
-						x = rtxtEvent
-						x.Text = x.Text & "'Oh, I was vacationing in Mexico and accidently caught montezuma's revenge."
-						x = rtxtEvent
-						x.Text = x.Text & "I have got constipation like you would not believe! Oh my aching stomach!'" & vbCrLf
+						rtxtEvent.Text &= "'Oh, I was vacationing in Mexico and accidently caught montezuma's revenge."
+						rtxtEvent.Text &= "I have got constipation like you would not believe! Oh my aching stomach!'" & vbCrLf
 					Case 42 '(3) (CURED)
-						x = rtxtEvent
-						x.Text = x.Text & "'Oh, thank you, I feel much better now...'" & vbCrLf
-						x = rtxtEvent
-						x.Text = x.Text & "'Would you be able to help me to find my teeth which I lost?'" & vbCrLf
+						rtxtEvent.Text &= "'Oh, thank you, I feel much better now...'" & vbCrLf
+						rtxtEvent.Text &= "'Would you be able to help me to find my teeth which I lost?'" & vbCrLf
 					Case 43
 						'swim in dolphin river
 						pstrGameover = "There are schools of barracuda out there!"
@@ -315,8 +257,7 @@ Partial Public Class frmMain
 					Case 44 ''LEAP OFF CLIFF HANG GLIDER
 						CHKINVENTORY(26) ' BEACH UMBRELLA
 						If pblnItem = True Then
-							x = rtxtEvent
-							x.Text = x.Text & "You leap off the cliff and are caught up in the winds (with help of large beach umbrella) blowing you back to the mainland. What a cool way to travel!" & vbCrLf
+							rtxtEvent.Text &= "You leap off the cliff and are caught up in the winds (with help of large beach umbrella) blowing you back to the mainland. What a cool way to travel!" & vbCrLf
 							Sound.WAV("trippy", 0)
 							paintPlayer(2) = 32
 						Else
@@ -326,27 +267,19 @@ Partial Public Class frmMain
 							pblnGameOver = True
 						End If
 					Case 45 'PUT slug in microwave2
-						x = rtxtEvent
-						x.Text = x.Text & "You open the microwave and pop in your banana slug."
-						x = rtxtEvent
-						x.Text = x.Text & "You grin, close the door, and set the microwave to 30 seconds."
-						x = rtxtEvent
-						x.Text = x.Text & "The slug swells up and explodes, creating a tremendous mess inside the microwave."
-						x = rtxtEvent
-						x.Text = x.Text & "That's naughty! But it was worth it..." & vbCrLf
+						rtxtEvent.Text &= "You open the microwave and pop in your banana slug."
+						rtxtEvent.Text &= "You grin, close the door, and set the microwave to 30 seconds."
+						rtxtEvent.Text &= "The slug swells up and explodes, creating a tremendous mess inside the microwave."
+						rtxtEvent.Text &= "That's naughty! But it was worth it..." & vbCrLf
 						' Using the slug is one-shot: the item and this option are both removed.
 						REMOVEINVENTORY(17)
 						REMOVEOPTION(pintOption)
 						Sound.WAV("explode", 0)
 					Case 46 'put chicken in microwave
-						x = rtxtEvent
-						x.Text = x.Text & "You open the microwave and pop in the flatten chicken."
-						x = rtxtEvent
-						x.Text = x.Text & "Then you close the door, and set the microwave to 60 seconds."
-						x = rtxtEvent
-						x.Text = x.Text & "You start smelling the smell of cooked chicken."
-						x = rtxtEvent
-						x.Text = x.Text & "But based on its appearance, you guess only the zombies might like it." & vbCrLf
+						rtxtEvent.Text &= "You open the microwave and pop in the flatten chicken."
+						rtxtEvent.Text &= "Then you close the door, and set the microwave to 60 seconds."
+						rtxtEvent.Text &= "You start smelling the smell of cooked chicken."
+						rtxtEvent.Text &= "But based on its appearance, you guess only the zombies might like it." & vbCrLf
 
 						
 						REMOVEINVENTORY(19)
@@ -355,8 +288,7 @@ Partial Public Class frmMain
 						paintPlayer(4) = paintPlayer(4) + 1
 						Sound.WAV("microwave", 0)
 					Case 47
-						x = rtxtEvent
-						x.Text = x.Text & "Thank you for everything! I will never forget your good deeds!" & vbCrLf
+						rtxtEvent.Text &= "Thank you for everything! I will never forget your good deeds!" & vbCrLf
 					Case 48 'THROW ITEMS STOLEN AT QUALEZA'S HOUSE
 					
 						
@@ -380,8 +312,7 @@ Partial Public Class frmMain
 						pstrGameover = "You sit patiently awaiting in the living room, awaiting Qualeza's birthday party to start..." & vbCrLf
 
 					Case 49 'DUMP OUT COLA (PEPSI TO FREE PEPSI)
-						x = rtxtEvent
-						x.Text = x.Text & "You fill the the empty jar with cans of cola taken from the refrigerator." & vbCrLf
+						rtxtEvent.Text &= "You fill the the empty jar with cans of cola taken from the refrigerator." & vbCrLf
 						' This changes the stored examine id for entry 3 of room 17.
 						paintRoomExam(1, 17, 3) = 286
 						REPLACEINVENTORY(6, 38)

@@ -44,7 +44,7 @@ Partial Public Class frmMain
         TextBox1.Text = ""
         ' The save file is named after the player, for example "Bob.ADV", so saving again under
         ' the same name replaces it.
-        Dim finfile As String = pstrPlayername & ".ADV"
+        Dim strSaveFilename As String = pstrPlayername & ".ADV"
         ' The file starts with the player name, then 30 lines of "index,value".
         TextBox1.Text = pstrPlayername & vbCrLf
         ''SAVE PLAYER DATA
@@ -92,22 +92,17 @@ Partial Public Class frmMain
         TextBox1.Text = TextBox1.Text & pintMove & vbCrLf
         'add the location type of stuff
         TextBox1.Text = TextBox1.Text & pstrTitle & vbCrLf
-        Dim res As Integer
-        res = MessageBox.Show("THE CURRENT GAME DATA HAS BEEN SAVED" & vbCrLf & "CLICK OK TO CONTINUE YOUR QUEST...", "SAVING GAME DATA", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show("THE CURRENT GAME DATA HAS BEEN SAVED" & vbCrLf & "CLICK OK TO CONTINUE YOUR QUEST...", "SAVING GAME DATA", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Dim encryptme As crypt
-        Dim test As StringBuilder
         Dim strTempFileName As String = "tmpldds"
         encryptme = New crypt("encrypt")
         encryptme.filetoopen = strTempFileName
-        encryptme.filetosave = finfile
+        encryptme.filetosave = strSaveFilename
         encryptme.password = "24681357"
 
-        Dim TextToCrypt As String
-        Dim strstring As String
-        TextToCrypt = TextBox1.Text
-        strstring = TextToCrypt
+        Dim strText As String = TextBox1.Text
 
-        If strstring.Length < 1 Then
+        If strText.Length < 1 Then
             MsgBox("Nothing in hidden textbox to encrypt.")
             Exit Sub
         End If
@@ -117,11 +112,11 @@ Partial Public Class frmMain
         Dim fs As New IO.FileStream(strTempFileName, IO.FileMode.Create, IO.FileAccess.Write, IO.FileShare.None)
         Dim sw As New IO.StreamWriter(fs)
         ' WriteLine adds one more line break after the text's own final vbCrLf.
-        sw.WriteLine(strstring)
+        sw.WriteLine(strText)
         sw.Close()
         fs.Close()
 
-        test = encryptme.cryptIt
+        encryptme.cryptIt()
         frm.Close()
 
         'Delete temp (decrypted) file so it won't confuse user into thinking it's supposed to be a text file and not binary.
@@ -195,10 +190,7 @@ Partial Public Class frmMain
     End Sub
     Sub UPDATEHIGHSCORE()                                           'update the HIGH OF HIGHSCORES
         TextBox1.Text = ""                                          'clear textbox
-        Dim finfile As String
         Dim fi As FileInfo
-        Dim sentence As StringBuilder
-        finfile = "HOF.DAT"
         ' HOF.DAT holds 10 names, then 10 scores, 10 percentages and 10 move counts, with
         ' pstrTitle last, making 41 lines.
         For x = 1 To 10
@@ -217,30 +209,27 @@ Partial Public Class frmMain
         Dim encryptme As crypt
         Dim strTempFileName As String = "lddtmps"
         encryptme = New crypt("encrypt")
-        encryptme.filetoopen = "lddtmps"
+        encryptme.filetoopen = strTempFileName
         encryptme.filetosave = "HOF.DAT"
         encryptme.password = "24681357"
 
-        Dim TextToCrypt As String
-        Dim strstring As String
-        TextToCrypt = TextBox1.Text
-        strstring = TextToCrypt
+        Dim strText As String = TextBox1.Text
 
-        If strstring.Length < 1 Then
+        If strText.Length < 1 Then
             MsgBox("Nothing in hidden textbox to encrypt.")
             Exit Sub
         End If
 
         Dim fs As New IO.FileStream(strTempFileName, IO.FileMode.Create, IO.FileAccess.Write, IO.FileShare.None)
         Dim sw As New IO.StreamWriter(fs)
-        sw.WriteLine(strstring)
+        sw.WriteLine(strText)
         sw.Close()
         fs.Close()
 
-        sentence = encryptme.cryptIt
+        encryptme.cryptIt()
 
         'Delete temp (decrypted) file so it won't confuse user into thinking it's supposed to be a text file and not binary.
-        fi = New IO.FileInfo("lddtmps")
+        fi = New IO.FileInfo(strTempFileName)
         fi.Delete()
     End Sub
 
