@@ -275,7 +275,7 @@ Partial Public Class frmMain
         'playerid()=4=score
 
         'Update room id
-        lblRoomId.Text = "(" & CStr(paintPlayer(1)) & "," & CStr(paintPlayer(2)) & ")"
+        lblRoomId.Text = "(" & paintPlayer(1) & "," & paintPlayer(2) & ")"
 
         'update inventory items
         LstInventory.Items.Clear()
@@ -285,7 +285,7 @@ Partial Public Class frmMain
 
         For mintLoop = 20 To 30
             If paintPlayer(mintLoop) = 0 Then Exit For
-            mstrLineItem = CStr(mintLoop - 19) & "-" & pastrItem(CInt(paintPlayer(mintLoop)))
+            mstrLineItem = CStr(mintLoop - 19) & "-" & pastrItem(paintPlayer(mintLoop))
             LstInventory.Items.Add(mstrLineItem)
         Next mintLoop
 
@@ -293,9 +293,9 @@ Partial Public Class frmMain
 
         '''''''''''''''''''''''''''''Update events here!!
 
-        lblDesc.Text = pastrRoomDesc(CInt(paintRoomDesc(CInt(paintPlayer(1)), CInt(paintPlayer(2)))))
+        lblDesc.Text = pastrRoomDesc(paintRoomDesc(paintPlayer(1), paintPlayer(2)))
 
-        rtxDesc2.Text = pastrRoomDesc(CInt(paintRoomDesc2(CInt(paintPlayer(1)), CInt(paintPlayer(2))))) & vbCrLf
+        rtxDesc2.Text = pastrRoomDesc(paintRoomDesc2(paintPlayer(1), paintPlayer(2))) & vbCrLf
 
         DESCAMEND()
 
@@ -319,8 +319,8 @@ Partial Public Class frmMain
             pblnNewRoom = False
         End If
 
-        If pablnRoomVisit(CInt(paintPlayer(2))) = False Then
-            pablnRoomVisit(CInt(paintPlayer(2))) = True
+        If pablnRoomVisit(paintPlayer(2)) = False Then
+            pablnRoomVisit(paintPlayer(2)) = True
             paintPlayer(3) = paintPlayer(3) + 10
         End If
         'update data
@@ -336,7 +336,7 @@ Partial Public Class frmMain
 
         Dim mintCompletePercentage As Integer
         mintCompletePercentage = CInt(paintPlayer(4) / pintCompletion * 100)
-        lblComplete.Text = CStr(mintCompletePercentage) & "%"
+        lblComplete.Text = mintCompletePercentage & "%"
         lblScore.Text = CStr(paintPlayer(3))
 
         If pblnGameOver Then
@@ -479,42 +479,42 @@ Partial Public Class frmMain
         rtxDesc2.Text += vbCrLf & "Obvious exits are:" & vbCrLf
 
 
-        If paintNorth(CInt(paintPlayer(1)), CInt(paintPlayer(2))) <> 0 Then
+        If paintNorth(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "NORTH  "
             mblnNoExit = True
         End If
 
-        If paintSouth(CInt(paintPlayer(1)), CInt(paintPlayer(2))) <> 0 Then
+        If paintSouth(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "SOUTH  "
             mblnNoExit = True
         End If
 
-        If paintEast(CInt(paintPlayer(1)), CInt(paintPlayer(2))) <> 0 Then
+        If paintEast(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "EAST  "
             mblnNoExit = True
         End If
 
-        If paintWest(CInt(paintPlayer(1)), CInt(paintPlayer(2))) <> 0 Then
+        If paintWest(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "WEST  "
             mblnNoExit = True
         End If
 
-        If paintNW(CInt(paintPlayer(1)), CInt(paintPlayer(2))) <> 0 Then
+        If paintNW(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "NORTHWEST  "
             mblnNoExit = True
         End If
 
-        If paintNE(CInt(paintPlayer(1)), CInt(paintPlayer(2))) <> 0 Then
+        If paintNE(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "NORTHEAST  "
             mblnNoExit = True
         End If
 
-        If paintSW(CInt(paintPlayer(1)), CInt(paintPlayer(2))) <> 0 Then
+        If paintSW(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "SOUTHWEST  "
             mblnNoExit = True
         End If
 
-        If paintSE(CInt(paintPlayer(1)), CInt(paintPlayer(2))) <> 0 Then
+        If paintSE(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "SOUTHEAST  "
             mblnNoExit = True
         End If
@@ -548,7 +548,7 @@ Partial Public Class frmMain
         pblnItem = False
 
         For mintCount = 1 To 30
-            If paintRoomItem(CInt(paintPlayer(1)), CInt(paintPlayer(2)), mintCount) = vintItem Then
+            If paintRoomItem(paintPlayer(1), paintPlayer(2), mintCount) = vintItem Then
                 pblnItem = True
             End If
         Next mintCount
@@ -697,7 +697,7 @@ Partial Public Class frmMain
 
         For mintLoop = 1 To 30
 
-            If paintRoomItem(CInt(paintPlayer(1)), CInt(paintPlayer(2)), mintLoop) = 0 Then
+            If paintRoomItem(paintPlayer(1), paintPlayer(2), mintLoop) = 0 Then
                 pintCount = mintLoop
                 Exit For
 
@@ -716,7 +716,7 @@ Partial Public Class frmMain
         rtxDesc2.Text += vbCrLf & pstrItem & vbCrLf
 
         For mintLoop = 1 To pintCount - 1
-            rtxDesc2.Text += pastrItem(CInt(paintRoomItem(CInt(paintPlayer(1)), CInt(paintPlayer(2)), mintLoop))) & vbCrLf
+            rtxDesc2.Text += pastrItem(paintRoomItem(paintPlayer(1), paintPlayer(2), mintLoop)) & vbCrLf
 
 
         Next mintLoop

@@ -40,7 +40,7 @@ Partial Public Class frmMain
                 ' The value is the text after the first separator. With no separator, IndexOf
                 ' gives -1 and Substring(0) keeps the whole line.
                 intHeader = strLine.IndexOf(",")
-                paintPlayer(m) = CLng(strLine.Substring(intHeader + 1))
+                paintPlayer(m) = CInt(strLine.Substring(intHeader + 1))
             Next m
 
             'Read attributes which is dependant on playername

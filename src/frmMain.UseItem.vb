@@ -1516,7 +1516,7 @@ Partial Public Class frmMain
 
                     End If
 
-                    pfrmInput.lstItem.Items.Add(CStr(X) & " - " & _
+                    pfrmInput.lstItem.Items.Add(X & " - " & _
                                               pastrItem(paintRoomItem _
                                               (paintPlayer(1), _
                                                 paintPlayer(2), X)))
@@ -1546,7 +1546,7 @@ Partial Public Class frmMain
 
                     If paintPlayer(X + 19) = 0 Then Exit For
 
-                    pfrmInput.lstItem.Items.Add(CStr(X) & " - " & _
+                    pfrmInput.lstItem.Items.Add(X & " - " & _
                           pastrItem(paintPlayer(X + 19)))
 
                 Next
@@ -1573,7 +1573,7 @@ Partial Public Class frmMain
 
                     If paintPlayer(X + 19) = 0 Then Exit For
 
-                    pfrmInput.lstItem.Items.Add(CStr(X) & " - " & _
+                    pfrmInput.lstItem.Items.Add(X & " - " & _
                           pastrItem(paintPlayer(X + 19)))
 
                 Next
