@@ -9,9 +9,9 @@ Partial Public Class frmMain
 
 #Region "LOADING AND SAVING OF GAME DATA"
     Private Sub btnLoadGame_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadGame.Click
-        Dim statpos As Integer
-        statpos = MessageBox.Show("Loading Data from existing file?", "Loading previous saved game data", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
-        If statpos = 6 Then                                     'only load if user selects YES
+        Dim msgLoad As DialogResult
+        msgLoad = MessageBox.Show("Loading Data from existing file?", "Loading previous saved game data", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
+        If msgLoad = DialogResult.Yes Then                                     'only load if user selects YES
             Call LOADGAMEDIALOG()                               'get filename user wants to LOAD
             Dim frm As frmStatus = New frmStatus()
             frm.Show("Setting up standard data")
@@ -36,9 +36,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnSaveGame_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveGame.Click
-        Dim statpos As Integer
-        statpos = MessageBox.Show("Saving Current Game? (will overwrite any existing file)", "Confirmation Needed...", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
-        If statpos = 7 Then Exit Sub
+        Dim msgSave As DialogResult
+        msgSave = MessageBox.Show("Saving Current Game? (will overwrite any existing file)", "Confirmation Needed...", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
+        If msgSave = DialogResult.No Then Exit Sub
         Dim frm As frmStatus = New frmStatus()
         frm.Show("Saving Current Game...")
         TextBox1.Text = ""
