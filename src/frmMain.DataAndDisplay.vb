@@ -356,7 +356,7 @@ Partial Public Class frmMain
     End Sub
 
     Public Sub DESCAMEND()
-        Dim mblnNoExit As Boolean = True
+        Dim mblnExit As Boolean = True
 
         Select Case paintPlayer(1)
             Case 1
@@ -475,52 +475,52 @@ Partial Public Class frmMain
                 End Select  'case 1
         End Select 'case playerid(1)
 
-        mblnNoExit = False
+        mblnExit = False
         rtxDesc2.Text += vbCrLf & "Obvious exits are:" & vbCrLf
 
 
         If paintNorth(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "NORTH  "
-            mblnNoExit = True
+            mblnExit = True
         End If
 
         If paintSouth(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "SOUTH  "
-            mblnNoExit = True
+            mblnExit = True
         End If
 
         If paintEast(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "EAST  "
-            mblnNoExit = True
+            mblnExit = True
         End If
 
         If paintWest(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "WEST  "
-            mblnNoExit = True
+            mblnExit = True
         End If
 
         If paintNW(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "NORTHWEST  "
-            mblnNoExit = True
+            mblnExit = True
         End If
 
         If paintNE(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "NORTHEAST  "
-            mblnNoExit = True
+            mblnExit = True
         End If
 
         If paintSW(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "SOUTHWEST  "
-            mblnNoExit = True
+            mblnExit = True
         End If
 
         If paintSE(paintPlayer(1), paintPlayer(2)) <> 0 Then
             rtxDesc2.Text += "SOUTHEAST  "
-            mblnNoExit = True
+            mblnExit = True
         End If
 
 
-        If Not mblnNoExit Then
+        If Not mblnExit Then
             rtxDesc2.Text += "None"
         End If
 

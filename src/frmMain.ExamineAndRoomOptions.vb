@@ -13,7 +13,7 @@ Partial Public Class frmMain
 
         'local variables:
         Dim intList As Integer
-        Dim frmName As frmEntry2
+        Dim frmPick As frmEntry2
         Dim intcount As Integer
         Dim intloop As Integer
 
@@ -84,10 +84,10 @@ Partial Public Class frmMain
                 Next intloop
 
                 intcount = 0
-                frmName = New frmEntry2()
-                frmName.lblDisplay.Text = "SELECT AN ITEM TO OPEN..."
-                frmName.btnOK.Text = "OK"
-                frmName.lstItem.Items.Add("0-Do not Open anything")
+                frmPick = New frmEntry2()
+                frmPick.lblDisplay.Text = "SELECT AN ITEM TO OPEN..."
+                frmPick.btnOK.Text = "OK"
+                frmPick.lstItem.Items.Add("0-Do not Open anything")
                 ' intcount always equals intloop here, so the number shown before each name is the
                 ' temp slot index.
                 For intloop = 1 To intList
@@ -103,23 +103,23 @@ Partial Public Class frmMain
                             ' Gives text such as "North:" followed by the door's name from
                             ' pastrDirection.
                             pastrTempItem(intloop) += pastrDirection(paintTempitem(intloop))
-                            frmName.lstItem.Items.Add(intcount & "-" & pastrTempItem(intloop))
+                            frmPick.lstItem.Items.Add(intcount & "-" & pastrTempItem(intloop))
                         Case 2, 3
                             pastrTempItem(intloop) = pastrItem(paintTempitem(intloop))
-                            frmName.lstItem.Items.Add(intcount & "-" & pastrTempItem(intloop))
+                            frmPick.lstItem.Items.Add(intcount & "-" & pastrTempItem(intloop))
                         Case 4
                             ' Inventory entries get "(Inventory)" after the name so they stand
                             ' apart from room items with the same name.
                             pastrTempItem(intloop) = pastrItem(paintTempitem(intloop)) & "(Inventory)"
-                            frmName.lstItem.Items.Add(intcount & "-" & pastrTempItem(intloop))
+                            frmPick.lstItem.Items.Add(intcount & "-" & pastrTempItem(intloop))
                     End Select
                 Next intloop
 
                 ' Each branch must call Type with "Open" or "Close" before ShowDialog, because
                 ' this call blocks until the dialog closes.
-                frmName.Type("Open")
-                frmName.txtDesc.Text = ""
-                frmName.ShowDialog()
+                frmPick.Type("Open")
+                frmPick.txtDesc.Text = ""
+                frmPick.ShowDialog()
             Case 2              'Close
                 If paintDirectClose(paintNorth(1, paintPlayer(2))) = 1 Then
                     intList = intList + 1
@@ -177,10 +177,10 @@ Partial Public Class frmMain
 
 
                 intcount = 0
-                frmName = New frmEntry2()
-                frmName.lblDisplay.Text = "SELECT AN ITEM TO CLOSE..."
-                frmName.btnOK.Text = "OK"
-                frmName.lstItem.Items.Add("0-Do not close anything")
+                frmPick = New frmEntry2()
+                frmPick.lblDisplay.Text = "SELECT AN ITEM TO CLOSE..."
+                frmPick.btnOK.Text = "OK"
+                frmPick.lstItem.Items.Add("0-Do not close anything")
                 For intloop = 1 To intList
                     intcount = intcount + 1
                     Select Case paintTempItemtype(intloop)
@@ -192,19 +192,19 @@ Partial Public Class frmMain
                             If paintTempItempos(intloop) = 4 Then pastrTempItem(intloop) = "West:"
 
                             pastrTempItem(intloop) += pastrDirection(paintTempitem(intloop))
-                            frmName.lstItem.Items.Add(intcount & "-" & pastrTempItem(intloop))
+                            frmPick.lstItem.Items.Add(intcount & "-" & pastrTempItem(intloop))
                         Case 2, 3
                             pastrTempItem(intloop) = pastrItem(paintTempitem(intloop))
-                            frmName.lstItem.Items.Add(intcount & "-" & pastrTempItem(intloop))
+                            frmPick.lstItem.Items.Add(intcount & "-" & pastrTempItem(intloop))
                         Case 4
                             pastrTempItem(intloop) = pastrItem(paintTempitem(intloop)) & "(Inventory)"
-                            frmName.lstItem.Items.Add(intcount & "-" & pastrTempItem(intloop))
+                            frmPick.lstItem.Items.Add(intcount & "-" & pastrTempItem(intloop))
                     End Select
                 Next intloop
 
-                frmName.Type("Close")
-                frmName.txtDesc.Text = ""
-                frmName.ShowDialog()
+                frmPick.Type("Close")
+                frmPick.txtDesc.Text = ""
+                frmPick.ShowDialog()
             Case 3
         End Select
     End Sub
@@ -222,8 +222,8 @@ Partial Public Class frmMain
         ' Every puzzle step below compares this text exactly with a fixed item name and compares a
         ' paintRoomExam slot with a stage code. Renaming an item in the examine list stops its
         ' step from firing.
-        Dim pstrItem As String = CStr(lstExamine.Items(lstExamine.SelectedIndex))
-        rtxtEvent.Text += "[" & pstrPlayername & " examines " & pstrItem & "]" & vbNewLine
+        Dim strItem As String = CStr(lstExamine.Items(lstExamine.SelectedIndex))
+        rtxtEvent.Text += "[" & pstrPlayername & " examines " & strItem & "]" & vbNewLine
 
         ' The list box is 0-based and pastrListExam is 1-based, so the first list row reads
         ' pastrListExam(1).
@@ -235,7 +235,7 @@ Partial Public Class frmMain
                     Case Is > 58, Is < 2 'Unused.
                     Case 2 'Bedroom 1
                         If paintRoomExam(1, 2, 1) = 222 Then
-                            If pstrItem = "Dresser" Then
+                            If strItem = "Dresser" Then
                                 'need to update items in list box; open top drawer - item 224
                                 paintRoomExam(1, 2, 1) = 223
                                 paintRoomExam(1, 2, 3) = 224
@@ -244,7 +244,7 @@ Partial Public Class frmMain
                         End If
                         'reveal birthday cards
                         If paintRoomExam(1, 2, 2) = 226 Then
-                            If pstrItem = "Birthday cards" Then
+                            If strItem = "Birthday cards" Then
                                 paintRoomExam(1, 2, 2) = 227
                                 Call ADDITEM(12)               'Add item to players inventory
                                 paintPlayer(4) += 1
@@ -256,7 +256,7 @@ Partial Public Class frmMain
                         ' does not fire then, because the text "Dresser" is not "Top drawer of
                         ' dresser".
                         If paintRoomExam(1, 2, 3) = 224 Then
-                            If pstrItem = "Top drawer of dresser" Then
+                            If strItem = "Top drawer of dresser" Then
                                 paintRoomExam(1, 2, 3) = 225
                                 Call ADDITEM(9)                'Add item to players inventory
                                 paintPlayer(4) += 1
@@ -265,7 +265,7 @@ Partial Public Class frmMain
                         End If
                     Case 3
                         If paintRoomExam(1, 3, 1) = 258 Then
-                            If pstrItem = "Tables" Then
+                            If strItem = "Tables" Then
                                 paintRoomExam(1, 3, 1) = 259
                                 paintRoomOption(1, 3, 1) = 28  'Allow player to look under bed
                                 paintPlayer(4) += 1
@@ -274,7 +274,7 @@ Partial Public Class frmMain
                         End If
                     Case 8
                         If paintRoomExam(1, 8, 1) = 280 Then
-                            If pstrItem = "Stand" Then
+                            If strItem = "Stand" Then
                                 paintRoomExam(1, 8, 1) = 281
                                 Call ADDITEM(33)               'Add item to players inventory
                                 paintPlayer(4) += 1
@@ -284,7 +284,7 @@ Partial Public Class frmMain
                         End If
                     Case 9 'Storage. Look on shelves
                         If paintRoomExam(1, 9, 2) = 215 Then
-                            If pstrItem = "Shelves" Then
+                            If strItem = "Shelves" Then
                                 'find switch
                                 paintRoomExam(1, 9, 2) = 216
                                 Call ADDITEM(5)                'Add item to players inventory
@@ -294,7 +294,7 @@ Partial Public Class frmMain
                         End If
                     Case 10 'Disco. Look under carpet for key
                         If paintRoomExam(1, 10, 1) = 206 Then
-                            If pstrItem = "Carpet" Then
+                            If strItem = "Carpet" Then
                                 paintRoomExam(1, 10, 1) = 283
                                 Call ADDITEM(31)                'Add item to players inventory
                                 paintPlayer(4) += 1
@@ -304,7 +304,7 @@ Partial Public Class frmMain
                         End If
                     Case 14 'Kitchen. Look in trash for tape
                         If paintRoomExam(1, 14, 1) = 268 Then
-                            If pstrItem = "Trash" Then
+                            If strItem = "Trash" Then
                                 'find tape
                                 paintRoomExam(1, 14, 1) = 269
                                 paintPlayer(4) += 1
@@ -317,20 +317,20 @@ Partial Public Class frmMain
                         ' each click moves only one stage. In the reverse order one click would
                         ' run 266 to 267 to 268 to 269 and give the tape at once.
                         If paintRoomExam(1, 14, 1) = 267 Then
-                            If pstrItem = "Trash" Then
+                            If strItem = "Trash" Then
                                 paintRoomExam(1, 14, 1) = 268
                                 Call UPDATEEXAMINEBOX()        'update items in list box
                             End If
                         End If
                         If paintRoomExam(1, 14, 1) = 266 Then
-                            If pstrItem = "Trash" Then
+                            If strItem = "Trash" Then
                                 paintRoomExam(1, 14, 1) = 267
                                 Call UPDATEEXAMINEBOX()        'update items in list box
                             End If
                         End If
                     Case 17 'Storage
                         If paintRoomExam(1, 17, 2) = 212 Then
-                            If pstrItem = "Drawer" Then
+                            If strItem = "Drawer" Then
                                 'find matches
                                 paintRoomExam(1, 17, 2) = 213
                                 paintPlayer(4) += 1
@@ -340,7 +340,7 @@ Partial Public Class frmMain
                         End If
                     Case 18 'living room main. Look at standing lamps if dark
                         If paintRoomExam(1, 18, 1) = 203 Then
-                            If pstrItem = "Lamps in living room" Then
+                            If strItem = "Lamps in living room" Then
                                 'find lamp base
                                 paintRoomExam(1, 18, 1) = 204
                                 Call ADDITEM(1)                'Add item to players inventory
@@ -350,7 +350,7 @@ Partial Public Class frmMain
                         End If
                     Case 19 'cupboard. Look under junk for matchbox
                         If paintRoomExam(1, 19, 1) = 207 Then
-                            If pstrItem = "Junk" Then
+                            If strItem = "Junk" Then
                                 'look on ground again to find matchbox
                                 paintRoomExam(1, 19, 1) = 208
                                 Call ADDITEM(2)                'Add item to players inventory
@@ -362,13 +362,13 @@ Partial Public Class frmMain
                         ' finds the matchbox also plays the mouse sound. Later clicks on Junk play
                         ' only the sound.
                         If paintRoomExam(1, 19, 1) = 208 Then
-                            If pstrItem = "Junk" Then
+                            If strItem = "Junk" Then
                                 Sound.WAV("mouse", 0)
                             End If
                         End If
                     Case 21 'UFO
                         If paintRoomExam(1, 21, 1) = 250 Then
-                            If pstrItem = "Field" Then
+                            If strItem = "Field" Then
                                 'look at item to levitate
                                 paintRoomExam(1, 21, 1) = 251
                                 Call ADDITEM(20)                'Add item to players inventory
@@ -379,7 +379,7 @@ Partial Public Class frmMain
                         ' The 250 check comes before this one, so the click that moves 249 to 250
                         ' cannot also give item 20. That needs another click on Field.
                         If paintRoomExam(1, 21, 1) = 249 Then
-                            If pstrItem = "Field" Then
+                            If strItem = "Field" Then
                                 'Finally see UFO
                                 paintRoomExam(1, 21, 1) = 250
                                 paintRoomExam(1, 21, 3) = 252 'allow for levitate
@@ -387,13 +387,13 @@ Partial Public Class frmMain
                             End If
                         End If
                         If paintRoomExam(1, 21, 2) = 248 Then
-                            If pstrItem = "Saucer-shaped UFO" Then
+                            If strItem = "Saucer-shaped UFO" Then
                                 Sound.WAV("ufo", 0)
                             End If
                         End If
                     Case 23
                         If paintRoomExam(1, 23, 2) = 272 Then
-                            If pstrItem = "Beach" Then
+                            If strItem = "Beach" Then
                                 paintRoomExam(1, 23, 2) = 273
                                 Call ADDITEM(25)               'Add item to players inventory
                                 Call UPDATEDISPLAY()           'update items in list box
@@ -401,7 +401,7 @@ Partial Public Class frmMain
                         End If
                     Case 26 'Roof 2. Look to the ground outside
                         If paintRoomExam(1, 26, 1) = 200 Then
-                            If pstrItem = "Road" Then
+                            If strItem = "Road" Then
                                 'it's hot here
                                 paintRoomExam(1, 26, 1) = 201
                                 paintRoomExam(1, 26, 2) = 202
@@ -410,7 +410,7 @@ Partial Public Class frmMain
                         End If
                     Case 44
                         If paintRoomExam(1, 44, 1) = 232 Then
-                            If pstrItem = "Coffin (opened)" Then
+                            If strItem = "Coffin (opened)" Then
                                 paintRoomExam(1, 44, 1) = 233
                                 Call ADDITEM(14)               'Add item to players inventory
                                 paintPlayer(4) += 1
@@ -419,7 +419,7 @@ Partial Public Class frmMain
                             End If
                         End If
                         If paintRoomExam(1, 44, 3) = 235 Then
-                            If pstrItem = "Gargoyle" Then
+                            If strItem = "Gargoyle" Then
                                 'need to update picture - start talking
                                 paintRoomOption(1, 44, 1) = 7
                                 Call UPDATEDISPLAY()           'update items in list box
@@ -427,7 +427,7 @@ Partial Public Class frmMain
                         End If
                     Case 46
                         If paintRoomExam(1, 46, 1) = 277 Then
-                            If pstrItem = "Sludge" Then
+                            If strItem = "Sludge" Then
                                 'just got homework assignment
                                 paintRoomExam(1, 46, 1) = 278   'examine slude
                                 paintRoomExam(1, 46, 2) = 279   'view homework
@@ -436,7 +436,7 @@ Partial Public Class frmMain
                         End If
                     Case 47
                         If paintRoomExam(1, 47, 1) = 275 Then
-                            If pstrItem = "Beach" Then
+                            If strItem = "Beach" Then
                                 'found bucket
                                 paintRoomExam(1, 47, 1) = 276   'find bucket
                                 Call ADDITEM(26)               'Add item to players inventory
@@ -446,7 +446,7 @@ Partial Public Class frmMain
                         End If
                     Case 49 'shed. search for tools
                         If paintRoomExam(1, 49, 1) = 239 Then
-                            If pstrItem = "Tools" Then
+                            If strItem = "Tools" Then
                                 'ground level search for gate key
                                 paintRoomExam(1, 49, 1) = 240
                                 Call ADDITEM(18)                'Add item to players inventory
@@ -456,7 +456,7 @@ Partial Public Class frmMain
                         End If
                     Case 51
                         If paintRoomExam(1, 51, 1) = 242 Then
-                            If pstrItem = "Large berry bushes" Then
+                            If strItem = "Large berry bushes" Then
                                 paintRoomExam(1, 51, 1) = 243
                                 Call ADDITEM(16)               'Add item to players inventory
                                 paintPlayer(4) += 1
@@ -466,7 +466,7 @@ Partial Public Class frmMain
                         End If
                     Case 58 'grass is high
                         If paintRoomExam(1, 58, 1) = 237 Then
-                            If pstrItem = "Leaves" Then
+                            If strItem = "Leaves" Then
                                 paintRoomExam(1, 58, 1) = 238
                                 Call ADDITEM(17)               'Add item to players inventory
                                 Call UPDATEDISPLAY()           'update items in list box
@@ -485,10 +485,10 @@ Partial Public Class frmMain
         mintEventLine = mintEventLine + 2                       'increment the current event line to account for the added text
     End Sub
     ''' <summary>
-    ''' Closes a door on both sides: the chosen direction in this room and the opposite direction in
-    ''' the neighbouring room. The side is taken from paintTempItempos(pintResponse), so this must
-    ''' run after TABULATEITEM(2) has filled the temp list and pintResponse holds the player's pick.
-    ''' A pick of 0 ("Do not close anything") matches no case and changes nothing.
+    ''' Sets a door's code on both sides, when it is opened or closed: the chosen direction in this
+    ''' room and the opposite direction in the neighbouring room. The side is taken from
+    ''' paintTempItempos(pintResponse), so this must run after TABULATEITEM has filled the temp list
+    ''' and pintResponse holds the player's pick. A pick of 0 ("Do not ...") changes nothing.
     ''' </summary>
     Public Sub REPLACEDOOR(ByVal vintDoortype)
         'goal: replace direction in room and opposite direction with code word because of a door close from user
@@ -497,9 +497,8 @@ Partial Public Class frmMain
             Case 1
                 paintNorth(1, paintPlayer(2)) = vintDoortype
                 ' The room to the north is pintNorthval lower and the room to the south is
-                ' pintSouthval higher, so these offsets must match the map layout. For example, if
-                ' pintNorthval were 8, closing north from room 20 would set the south side of room
-                ' 12.
+                ' pintSouthval higher, so these offsets must match the map layout. For example, with
+                ' pintNorthval 8, closing north from room 20 sets the south side of room 12.
                 paintSouth(1, paintPlayer(2) - pintNorthval) = vintDoortype
             Case 2
                 paintSouth(1, paintPlayer(2)) = vintDoortype
@@ -546,21 +545,21 @@ Partial Public Class frmMain
 
         'local variables:
         Dim intloop As Integer
-        Dim pblnItem As Boolean              'used to indicate that option is present
-        Dim pintoption As Integer                 'used to indicate the option number
+        Dim blnFound As Boolean              'used to indicate that option is present
+        Dim intSlot As Integer                 'used to indicate the option number
 
-        pblnItem = False
+        blnFound = False
         ' The loop does not stop at a match, so if the ID is in more than one slot, only the last
         ' of them is removed.
         For intloop = 1 To 5        'Check to see if it is present
             If paintRoomOption(paintPlayer(1), paintPlayer(2), intloop) = vintOptionID Then
-                pintoption = intloop
-                pblnItem = True
+                intSlot = intloop
+                blnFound = True
             End If
         Next intloop
         'Added condition so that the ID would be present to remove
-        If pblnItem Then
-            Call REMOVEOPTION(pintoption)
+        If blnFound Then
+            Call REMOVEOPTION(intSlot)
         End If
     End Sub
     ''' <summary>
@@ -604,14 +603,14 @@ Partial Public Class frmMain
         'other reminders:  no errors
 
         'local variables:
-        Dim pintloop As Integer
+        Dim intloop As Integer
 
         ' Cleared on each call so that an earlier True cannot carry over.
         pblnOption = False
-        For pintloop = 1 To 5
-            If paintRoomOption(paintPlayer(1), paintPlayer(2), pintloop) = vintOptionID Then
+        For intloop = 1 To 5
+            If paintRoomOption(paintPlayer(1), paintPlayer(2), intloop) = vintOptionID Then
                 pblnOption = True
             End If
-        Next pintloop
+        Next intloop
     End Sub
 End Class

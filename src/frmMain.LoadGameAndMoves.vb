@@ -7,27 +7,27 @@ Partial Public Class frmMain
         Dim intHeader As Integer
         Dim uoTextStream As System.IO.StreamReader
         Dim strLine As String
-        Dim strOldFilename As String = "tmplddl"
+        Dim strTempFilename As String = "tmplddl"
         Dim intPlayerRoom As Integer
         Dim m As Integer
         Dim o As Integer
         pblnGameOver = False
         pblnComplete = False
-        Dim intLoading As New frmStatus
-        intLoading.Show("Restore previously Saved game" & vbCrLf & "Please wait...")
+        Dim frmLoading As New frmStatus
+        frmLoading.Show("Restore previously Saved game" & vbCrLf & "Please wait...")
         Call INITIALDATA()
         Dim crypter As New crypt("decrypt")
 
         'initialize decryption
         crypter.filetoopen = pstrFilename
-        crypter.filetosave = strOldFilename
+        crypter.filetosave = strTempFilename
         crypter.password = "24681357"
         crypter.cryptIt()
 
         Try
             ' The file is read in a fixed line order: name, 30 attributes, 144 rooms, 144 visit
             ' flags, 50 specials, then the move count. That is 7282 lines in all.
-            uoTextStream = System.IO.File.OpenText(strOldFilename)
+            uoTextStream = System.IO.File.OpenText(strTempFilename)
 
             'Read playername
             pstrPlayername = uoTextStream.ReadLine
@@ -131,7 +131,7 @@ Partial Public Class frmMain
             ' The decrypted copy is deleted once every line has been read. After an exception
             ' above, the general Catch closes and deletes it.
             Dim fiNewCopy As System.IO.FileInfo
-            fiNewCopy = New System.IO.FileInfo(strOldFilename)
+            fiNewCopy = New System.IO.FileInfo(strTempFilename)
             fiNewCopy.Delete()
         Catch e As System.IO.FileNotFoundException
             MessageBox.Show("Cannot locate the file..." & vbCrLf & "Make sure you entered a valid player's name" & vbCrLf & "AUTO START BASED ON NEW GAME DATA", "PREVIOUS SAVED GAME NOT FOUND!", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -142,7 +142,7 @@ Partial Public Class frmMain
             'Display the error message
             MessageBox.Show(ex.Message, pstrPlayername, MessageBoxButtons.OK, MessageBoxIcon.Error)
             If uoTextStream IsNot Nothing Then uoTextStream.Close()
-            System.IO.File.Delete(strOldFilename)
+            System.IO.File.Delete(strTempFilename)
             Call GETUSERNAME()
             Call NEWGAME()
         End Try
@@ -157,7 +157,7 @@ Partial Public Class frmMain
         Me.BackgroundImage = New Bitmap(System.IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "PIC/" & "MAINBACK" & paintPlayer(1) & ".JPG"))
 
         rtxtEvent.Text = ""
-        intLoading.Close()
+        frmLoading.Close()
         MessageBox.Show("THE GAME DATA HAS BEEN LOADED" & vbCrLf & "CLICK OK TO CONTINUE YOUR QUEST...", "LOAD GAME DATA", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Call UPDATEDISPLAY()
         mintEventLine += 1

@@ -131,7 +131,7 @@ Partial Public Class frmMain
     Sub SETHIGHSCORE()
         'CHECK FOR PLAYER NAME SLOTTED
         Dim intpos As Integer = 0
-        Dim intpos2 As Integer = 0
+        Dim intListedPos As Integer = 0
         Dim intPercent As Integer
         ' VB's / divides as Double and the result is rounded into an Integer; for example, 7 of 20
         ' gives 35. A pintCompletion of zero gives Infinity or NaN, and the conversion then throws
@@ -140,13 +140,13 @@ Partial Public Class frmMain
         ' Counting down means that if a name appears twice, the higher place is the one kept.
         For x = 10 To 1 Step -1                         'check for a previous known player
             If pstrPlayername = pastrHOF(x) Then
-                intpos2 = x
+                intListedPos = x
             End If
         Next
-        If intpos2 <> 0 Then                            'PLAYER EXISTS IN LIST ALREADY
+        If intListedPos <> 0 Then                            'PLAYER EXISTS IN LIST ALREADY
             ' A player already in first place who beats their own score is overwritten in place,
             ' with no shifting. If the score is not higher, the check below exits.
-            If intpos2 = 1 AndAlso paintPlayer(3) > paintHOF(1) Then    'ALREADY HIGHEST SCORE - CURRENT GAME IS HIGHEST
+            If intListedPos = 1 AndAlso paintPlayer(3) > paintHOF(1) Then    'ALREADY HIGHEST SCORE - CURRENT GAME IS HIGHEST
                 pastrHOF(1) = pstrPlayername            '.
                 paintHOF(1) = paintPlayer(3)
                 paintHOFM(1) = pintMove
@@ -154,11 +154,11 @@ Partial Public Class frmMain
                 Call UPDATEHIGHSCORE()                  'do the file write
                 Exit Sub                                'exit
             End If
-            If paintPlayer(3) > paintHOF(intpos2) Then          'PLAYER SCORE HAS INCREASED
+            If paintPlayer(3) > paintHOF(intListedPos) Then          'PLAYER SCORE HAS INCREASED
                 ' This removes the player's old entry by moving the entries below it up one place.
                 ' Places 9 and 10 then hold the same entry until the insert below shifts place 9
                 ' back down over place 10.
-                For x = intpos2 To 9
+                For x = intListedPos To 9
                     pastrHOF(x) = pastrHOF(x + 1)
                     paintHOF(x) = paintHOF(x + 1)
                     paintHOFP(x) = paintHOFP(x + 1)             'move up one place on HOF
@@ -261,7 +261,7 @@ Partial Public Class frmMain
     End Sub
 #End Region
 
-#Region "OTHER HIGH OF FUNC"
+#Region "EXAMINE BOX"
     Sub UPDATEEXAMINEBOX()
         Dim count As Integer
         lstExamine.Items.Clear()

@@ -25,7 +25,7 @@ Partial Public Class frmMain
         Dim pstrItemused As String
         Dim pstrItemDesc As String
         Dim pintItemnumber As Integer
-        Dim pblnDestory As Boolean
+        Dim pblnDestroy As Boolean
         Dim pblnItemused As Boolean
 
         ' The move counter is raised before any check, so cancelling or having no items still
@@ -87,7 +87,7 @@ Partial Public Class frmMain
 
         pblnItemused = False
         ' These are reset per use, because the branches below only ever set them.
-        pblnDestory = False
+        pblnDestroy = False
 
         pstrItemused = ""
         pstrItemDesc = ""
@@ -110,7 +110,7 @@ Partial Public Class frmMain
 
                     ' The lampshade is consumed in every room; only the text depends on whether
                     ' the player is in room 3.
-                    pblnDestory = True
+                    pblnDestroy = True
                     Sound.WAV("drop", 0)
 
                 Else
@@ -118,7 +118,7 @@ Partial Public Class frmMain
                     pstrItemDesc = "You put the lampshade on your head " & _
                     "and you looked really cool!"
 
-                    pblnDestory = True
+                    pblnDestroy = True
                     Sound.WAV("drop", 0)
 
                 End If
@@ -515,7 +515,7 @@ Partial Public Class frmMain
 
                     paintPlayer(4) = paintPlayer(4) + 1
 
-                    pblnDestory = True
+                    pblnDestroy = True
 
                 End If
 
@@ -622,7 +622,7 @@ Partial Public Class frmMain
                     paintSpecial(5) = 1
                     paintPlayer(4) = paintPlayer(4) + 1
                     Sound.WAV("drop", 0)
-                    pblnDestory = True
+                    pblnDestroy = True
 
                 End If
 
@@ -781,7 +781,7 @@ Partial Public Class frmMain
 
                         paintRoomExam(1, 21, 3) = 253
 
-                        pblnDestory = True
+                        pblnDestroy = True
 
                         Sound.WAV("explode", 0)
 
@@ -809,7 +809,7 @@ Partial Public Class frmMain
                                         "into pieces! But there are " & _
                                         "still plenty of zombies around!"
 
-                        pblnDestory = True
+                        pblnDestroy = True
 
                         Sound.WAV("explode", 0)
 
@@ -836,7 +836,7 @@ Partial Public Class frmMain
                         pstrItemDesc += "Loud explosion is heard but " & _
                                         "nothing happened to them!!"
 
-                        pblnDestory = True
+                        pblnDestroy = True
 
                         Sound.WAV("explode", 0)
 
@@ -862,7 +862,7 @@ Partial Public Class frmMain
 
                     pstrItemDesc += "You throw the used Brillo pad away."
 
-                    pblnDestory = True
+                    pblnDestroy = True
 
                     paintRoomExam(1, 36, 1) = 230
 
@@ -951,7 +951,7 @@ Partial Public Class frmMain
 
                 End If
 
-                ' paintSpecial(1, 27) holds the state of room 27's south gate: 2 is locked to this
+                ' paintSouth(1, 27) holds the state of room 27's south gate: 2 is locked to this
                 ' key, 3 is unlocked and 4 is open. The silver key changes none of them; the
                 ' skeleton key (case 31) moves 2 to 3.
                 If paintPlayer(2) = 27 And _
@@ -989,7 +989,7 @@ Partial Public Class frmMain
 
                 pstrItemDesc = "You slip on your hockey mask to which " & _
                                "made you looked weird."
-                pblnDestory = True
+                pblnDestroy = True
 
                 paintSpecial(6) = 1
 
@@ -1134,7 +1134,7 @@ Partial Public Class frmMain
 
                     paintSouth(1, 27) = 3
                     paintPlayer(4) = paintPlayer(4) + 1
-                    pblnDestory = True
+                    pblnDestroy = True
 
                 End If
 
@@ -1158,7 +1158,7 @@ Partial Public Class frmMain
 
                     pstrItemDesc += "But I am too afraid to go there as there are many hungry zombies there. Can you help me?'"
 
-                    pblnDestory = True
+                    pblnDestroy = True
 
 
                     ' This flag unlocks the reward for the teeth in case 37.
@@ -1224,7 +1224,7 @@ Partial Public Class frmMain
                     ' (case 36).
                     paintSpecial(14) = 1
 
-                    pblnDestory = True
+                    pblnDestroy = True
 
                     Sound.WAV("drop", 0)
 
@@ -1354,7 +1354,7 @@ Partial Public Class frmMain
 
                     End If
 
-                    pblnDestory = True
+                    pblnDestroy = True
 
                     Call REMOVEOPTION(1)
                     Call CHKADDOPTION(47)
@@ -1400,7 +1400,7 @@ Partial Public Class frmMain
 
         '***** Remove item if pblnDestroy = true *****
 
-        If pblnDestory = True Then
+        If pblnDestroy = True Then
 
             ' Inventory slots 1 to 11 live at paintPlayer(20) to paintPlayer(30) and are kept
             ' packed from the front, because every listing loop stops at the first 0. Removing an
@@ -1452,7 +1452,7 @@ Partial Public Class frmMain
     Public Sub ADDITEM(ByVal vintItem As Integer)
 
         Dim Counter As Integer
-        Dim temp As Integer = 0
+        Dim intFreeSlot As Integer = 0
 
         ' This finds the first empty floor slot (1 to 30) of the current place, indexed by
         ' paintPlayer(1) and paintPlayer(2). Floor slots are packed like the inventory, so the
@@ -1462,7 +1462,7 @@ Partial Public Class frmMain
             If paintRoomItem(paintPlayer(1), _
                              paintPlayer(2), Counter) = 0 Then
 
-                temp = Counter
+                intFreeSlot = Counter
 
                 Exit For
 
@@ -1471,7 +1471,7 @@ Partial Public Class frmMain
         Next
 
         paintRoomItem(paintPlayer(1), _
-                           paintPlayer(2), temp) = vintItem
+                           paintPlayer(2), intFreeSlot) = vintItem
 
     End Sub
 #End Region
