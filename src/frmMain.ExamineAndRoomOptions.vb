@@ -1,5 +1,4 @@
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Builds a numbered pick list of what can be opened (vintType 1) or closed (vintType 2) and

@@ -1,7 +1,4 @@
-Imports System
-Imports Microsoft.VisualBasic.ControlChars
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
 
 #Region "SUBROUTINES"
 

@@ -1,6 +1,4 @@
-Imports VB = Microsoft.VisualBasic
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
 
 #Region " LOAD SAVED GAME "
     Public Sub LOADGAME()

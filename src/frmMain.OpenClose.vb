@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Partial Public Class frmMain
-	Inherits System.Windows.Forms.Form
 
 	' ***************************************************************************************************
 	' ***

@@ -1,9 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Imports VB = Microsoft.VisualBasic
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
 
 	''' <summary>
 	''' Handles the option in pintOption. It echoes the choice, runs the response stored for the

@@ -1,11 +1,6 @@
-Imports System
 Imports System.IO
-Imports System.Drawing
-Imports System.Windows.Forms
-Imports System.Text
 
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
 
 #Region "LOADING AND SAVING OF GAME DATA"
     Private Sub btnLoadGame_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadGame.Click

@@ -1,14 +1,4 @@
-#Region "Imports"
-
-Imports System.Math
-Imports System.Data.OleDb
-Imports ADODB
-Imports WMPLib
-
-#End Region
-
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
 
 #Region "btnUseItem_Click"
     '*****************************************************

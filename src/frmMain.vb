@@ -1,8 +1,6 @@
 Option Strict On
 Option Explicit On
 
-Imports ADODB
-
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
